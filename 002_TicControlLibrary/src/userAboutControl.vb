@@ -9,6 +9,7 @@ Public Class userAboutControl
     Private ReadOnly lblDetails As New Label
     Private WithEvents linkLicense As New LinkLabel
 
+    Private m_showLnkLicense As Boolean
     Private m_issueReference, m_releaseDate, m_buildVersion, m_imageVersion As String
 
     Public Sub New()
@@ -19,7 +20,7 @@ Public Class userAboutControl
         linkLicense.SetBounds(8, 116, 200, 18)
         linkLicense.Text = "Software Disclaimer"
         linkLicense.Visible = False
-        Controls.AddRange(New Control() {lblTitle, lblDetails, lnkLicense})
+        Controls.AddRange(New Control() {lblTitle, lblDetails, linkLicense})
     End Sub
 
     Public Property Title() As String
@@ -85,9 +86,10 @@ Public Class userAboutControl
 
     Public Property ShowLnkLicense() As Boolean
         Get
-            Return linkLicense.Visible
+            Return m_showLnkLicense
         End Get
         Set(ByVal Value As Boolean)
+            m_showLnkLicense = Value
             linkLicense.Visible = Value
         End Set
     End Property
