@@ -41,8 +41,8 @@ Partial Public Class ColourPalette
 
 #Region "Red Marker"
     ''' <summary>
-    ''' Sixty-four private rows, ROW0 to ROW63, are kept for the red marker; code outside this class
-    ''' can reach red marker data only through LUT_HEAMARKER_RED.
+    ''' Sixty-four private rows, ROW0 to ROW63, are declared for the red marker but stay Nothing: the
+    ''' shared constructor builds the rows of LUT_HEAMARKER_RED directly.
     ''' </summary>
     Private Shared LUT_HEAMARKER_RED_ROW0() As Integer
 
@@ -184,8 +184,8 @@ Partial Public Class ColourPalette
     'Second Marker Colour Set
 #Region "SoftRed Marker"
     ''' <summary>
-    ''' Same 64-row split as the red marker, ROW0 to ROW63, and likewise private, so outside code
-    ''' reads it only through LUT_HEATMARKER_SOFTRED.
+    ''' Same 64-row split as the red marker, ROW0 to ROW63, and likewise left Nothing; outside code
+    ''' reads the soft red marker through LUT_HEATMARKER_SOFTRED.
     ''' </summary>
     Private Shared LUT_HEAMARKER_SOFTRED_ROW0() As Integer
 
@@ -325,5 +325,91 @@ Partial Public Class ColourPalette
 
 #End Region
 
+#Region "Filling the tables"
+
+    ''' <summary>
+    ''' Runs once, before ColourPalette is first used. Each 768 table holds blue, green, red (0-255)
+    ''' for palette entries 0, coldest, to 255, hottest. Each marker row, picked by temperature
+    ''' 0-63, holds blue, green, red (0-63) for brightness levels 0-63; rows 32-63 are marked red.
+    ''' </summary>
+    Shared Sub New()
+        Dim t As Integer
+        Dim p As Integer
+
+        ReDim LUT_GREYSCALE_WHITEHOT(767), LUT_GREYSCALE_BLACKHOT(767), LUT_GREENSCALE_WHITEHOT(767), LUT_HALFCOLOUR_WHITEHOT(767)
+        ReDim LUT_HEATFINDER_RED_WHITEHOT(767), LUT_HEATFINDER_RED_BLACKHOT(767), LUT_HEATFINDER_SOFTRED_WHITEHOT(767), LUT_HEATFINDER_SOFTRED_BLACKHOT(767)
+        ReDim LUT_FULLCOLOUR1_WHITEHOT(767), LUT_FULLCOLOUR2_WHITEHOT(767), LUT_FULLCOLOUR3_WHITEHOT(767)
+
+        'key colours are given as red, green, blue
+        fillRamp(LUT_GREYSCALE_WHITEHOT, 0, 255, 0, 0, 0, 255, 255, 255)
+        fillRamp(LUT_GREYSCALE_BLACKHOT, 0, 255, 255, 255, 255, 0, 0, 0)
+        fillRamp(LUT_GREENSCALE_WHITEHOT, 0, 255, 0, 0, 0, 0, 255, 0)
+
+        'heat finders are grey up to entry 191 and red over the hottest quarter
+        Array.Copy(LUT_GREYSCALE_WHITEHOT, LUT_HEATFINDER_RED_WHITEHOT, 576)
+        Array.Copy(LUT_GREYSCALE_BLACKHOT, LUT_HEATFINDER_RED_BLACKHOT, 576)
+        Array.Copy(LUT_GREYSCALE_WHITEHOT, LUT_HEATFINDER_SOFTRED_WHITEHOT, 576)
+        Array.Copy(LUT_GREYSCALE_BLACKHOT, LUT_HEATFINDER_SOFTRED_BLACKHOT, 576)
+        fillRamp(LUT_HEATFINDER_RED_WHITEHOT, 192, 255, 160, 0, 0, 255, 0, 0)
+        fillRamp(LUT_HEATFINDER_RED_BLACKHOT, 192, 255, 160, 0, 0, 255, 0, 0)
+        fillRamp(LUT_HEATFINDER_SOFTRED_WHITEHOT, 192, 255, 208, 96, 96, 255, 144, 144)
+        fillRamp(LUT_HEATFINDER_SOFTRED_BLACKHOT, 192, 255, 208, 96, 96, 255, 144, 144)
+
+        'half colour is grey over the cooler half, then yellow, orange, red
+        Array.Copy(LUT_GREYSCALE_WHITEHOT, LUT_HALFCOLOUR_WHITEHOT, 384)
+        fillRamp(LUT_HALFCOLOUR_WHITEHOT, 128, 255, 255, 255, 0, 255, 128, 0, 255, 0, 0)
+
+        'full colour: iron (black, blue, magenta, orange, yellow, white), rainbow, then fire
+        fillRamp(LUT_FULLCOLOUR1_WHITEHOT, 0, 255, 0, 0, 0, 32, 0, 140, 204, 0, 119, 255, 128, 0, 255, 224, 0, 255, 255, 255)
+        fillRamp(LUT_FULLCOLOUR2_WHITEHOT, 0, 255, 0, 0, 0, 0, 0, 255, 0, 255, 255, 0, 255, 0, 255, 255, 0, 255, 0, 0)
+        fillRamp(LUT_FULLCOLOUR3_WHITEHOT, 0, 255, 0, 0, 0, 255, 0, 0, 255, 255, 0, 255, 255, 255)
+
+        ReDim LUT_HEAMARKER_RED(63), LUT_HEATMARKER_SOFTRED(63)
+        For t = 0 To 63
+            LUT_HEAMARKER_RED(t) = New Integer(191) {}
+            LUT_HEATMARKER_SOFTRED(t) = New Integer(191) {}
+            For p = 0 To 63
+                If t < 32 Then
+                    'cooler rows are plain grey
+                    setEntry(LUT_HEAMARKER_RED(t), p, p, p, p)
+                    setEntry(LUT_HEATMARKER_SOFTRED(t), p, p, p, p)
+                Else
+                    'hotter rows are red, deeper as the row gets hotter; soft red keeps more grey
+                    setEntry(LUT_HEAMARKER_RED(t), p, 63, p * (63 - t) \ 64, p * (63 - t) \ 64)
+                    setEntry(LUT_HEATMARKER_SOFTRED(t), p, 63, (p + 63 - t) \ 2, (p + 63 - t) \ 2)
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Spreads the key colours (red, green, blue each) evenly over entries first to last of lut,
+    ''' blending in a straight line between neighbouring keys.
+    ''' </summary>
+    Private Shared Sub fillRamp(ByVal lut() As Integer, ByVal first As Integer, ByVal last As Integer, ByVal ParamArray keys() As Integer)
+        Dim index As Integer
+        Dim key As Integer
+        Dim position As Double
+
+        For index = first To last
+            position = (index - first) * (keys.Length \ 3 - 1) / (last - first)
+            key = Math.Min(Int(position), keys.Length \ 3 - 2)
+            position -= key
+            setEntry(lut, index, keys(key * 3) + (keys(key * 3 + 3) - keys(key * 3)) * position, _
+                keys(key * 3 + 1) + (keys(key * 3 + 4) - keys(key * 3 + 1)) * position, _
+                keys(key * 3 + 2) + (keys(key * 3 + 5) - keys(key * 3 + 2)) * position)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Stores one entry the way TicImage.applyPalette reads it: blue, green, red from index * 3.
+    ''' </summary>
+    Private Shared Sub setEntry(ByVal lut() As Integer, ByVal index As Integer, ByVal red As Integer, ByVal green As Integer, ByVal blue As Integer)
+        lut(index * 3) = blue
+        lut(index * 3 + 1) = green
+        lut(index * 3 + 2) = red
+    End Sub
+
+#End Region
 
 End Class

@@ -165,10 +165,10 @@ Public Class frmProductionSetupStandardFinal
             TicMessage.PopupMsgBox("Setting Spatial Filter Mode = 2", 1000)
         End If
 
-        Tic.TicCmdObj.setDspParameters(dspParams)
-        Tic.TicCmdObj.setSpatialFilter(l_DSPParameters.SpatialFilterEnabled, l_DSPParameters.Spatial_filter_mode_setting)
+        Notify.TicCmdObj.setDspParameters(dspParams)
+        Notify.TicCmdObj.setSpatialFilter(l_DSPParameters.SpatialFilterEnabled, l_DSPParameters.Spatial_filter_mode_setting)
 
-        Tic.TicCmdObj.saveCurrentSettings()
+        Notify.TicCmdObj.saveCurrentSettings()
 
     End Sub
     ''' <summary>
@@ -178,9 +178,9 @@ Public Class frmProductionSetupStandardFinal
     Public Function zoom(ByVal zoomIn As Boolean) As Boolean
         Try
             Dim displaySettings As DisplaySettings
-            displaySettings = Tic.TicCmdObj.getDisplaySettings(True)
+            displaySettings = Notify.TicCmdObj.getDisplaySettings(True)
             displaySettings.ZoomX2 = zoomIn
-            Tic.TicCmdObj.setDisplaySettings(True, displaySettings.compile())
+            Notify.TicCmdObj.setDisplaySettings(True, displaySettings.compile())
             Cursor.Current = Cursors.Default
             If zoomIn = True Then
                 TicMessage.PopupMsgBox("Zooming In...", 1000)

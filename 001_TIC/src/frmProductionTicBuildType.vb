@@ -33,32 +33,32 @@ Partial Public Class frmProductionTicBuildType
     Private Sub btnArgus4Standard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus4Standard.Click
         ' The model is set before the file is read, so it stays changed even if the load fails.
         TicSettings.model = "P7030"
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7030.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7030.csv")
     End Sub
 
     Private Sub btnArgus49HERTZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus49HERTZ.Click
         TicSettings.model = "P7009"
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7009.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7009.csv")
     End Sub
 
     Private Sub btnArgus4LiteBasic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus4LiteBasic.Click
         TicSettings.model = ("P7030_LT")
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7030_LT.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7030_LT.csv")
     End Sub
 
     Private Sub btnArgus4Spot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus4Spot.Click
         TicSettings.model = ("P7030_LT_S")
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7030_LT_S.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7030_LT_S.csv")
     End Sub
 
     Private Sub btnArgus4LiteColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus4LiteColour.Click
         TicSettings.model = ("P7030_LT_C")
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7030_LT_C.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7030_LT_C.csv")
     End Sub
 
     Private Sub btnArgus4SpotColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArgus4SpotColour.Click
         TicSettings.model = ("P7030_LT_SC")
-        configBuildType(WorkingDir & "\Production\Initialisation\" & "P7030_LT_SC.csv")
+        configBuildType(gui.WorkingDir & "\Production\Initialisation\" & "P7030_LT_SC.csv")
     End Sub
 
 #Region "configBuildType()"

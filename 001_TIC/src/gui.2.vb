@@ -94,12 +94,10 @@ Partial Public Class gui
         mItmEnableLog.Checked = False
 
         ' set default directoies
-        With Utilities.TicBuild.Config
             ' Both paths are reset on every start, which overrides any value set earlier in the
             ' process.
-            .customInitFilePath = "C:\"
-            .customSplashScreenPath = "C:\"
-        End With
+        Utilities.TicBuild.Config.customInitFilePath = "C:\"
+        Utilities.TicBuild.Config.customSplashScreenPath = "C:\"
 
         ' Refreshes the Windows Form to visualize that never changing buttons etc.. tooltips, etc..
         Me.Refresh()

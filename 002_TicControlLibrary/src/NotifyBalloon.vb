@@ -1,46 +1,18 @@
 Imports System.ComponentModel
-Imports System.Runtime.InteropServices
 
 ''' <summary>
-''' Puts balloon text on an existing NotifyIcon by sending NIM_MODIFY to the shell. It can also
+''' Puts balloon text on an existing NotifyIcon through its ShowBalloonTip. It can also
 ''' hide the balloon once a given number of milliseconds has passed.
 ''' </summary>
 Public Class NotifyBalloon
 
-    <DllImport("shell32", CharSet:=CharSet.Auto, SetLastError:=True)>
-    Private Shared Function Shell_NotifyIconA(ByVal dwMessage As Integer, ByRef pnid As NOTIFYICONDATA) As Integer
-    End Function
-
     Public Const WM_USER As Long = &H400
-
-    '// Values for dwMessage
-    Private Const NIM_ADD As Integer = &H0
-    Private Const NIM_MODIFY As Integer = &H1
-    Private Const NIM_DELETE As Integer = &H2
-    Private Const NIM_SETVERSION As Integer = &H4
-
-    '// Values for uFlags
-    Private Const NIF_MESSAGE As Integer = &H1
-    Private Const NIF_ICON As Integer = &H2
-    Private Const NIF_TIP As Integer = &H4
-    Private Const NIF_STATE As Integer = &H8
-    Private Const NIF_INFO As Integer = &H10
-
-    '// Values for uVersion
-    Private Const NOTIFYICON_VERSION As Integer = &H5
 
     Public Enum BalloonMessageTypes
         None = &H0
         Info = &H1
         [Error] = &H3
     End Enum
-
-    Private Const NIIF_ERROR As Integer = &H3
-    Private Const NIIF_INFO As Integer = &H1
-    Private Const NIIF_NONE As Integer = &H0
-
-    '// Values for dwmessage
-    Private Const NIM_SETFOCUS As Integer = &H3
 
     '// Flag values for lParam
     Private Const NIN_BALLOONSHOW As Long = WM_USER + &H2
@@ -49,109 +21,20 @@ Public Class NotifyBalloon
     Private Const NIN_BALLOONUSERCLICK As Long = WM_USER + &H5
 
     ''' <summary>
-    ''' Field order and the fixed string sizes of 128, 256 and 64 must match the shell's
-    ''' structure layout. cbSize is taken from this layout.
-    ''' </summary>
-    Private Structure NOTIFYICONDATA
-        Public cbSize As Integer
-        Public hwnd As IntPtr
-        Public uID As Integer
-        Public uFlags As Integer
-        Public uCallbackMessage As IntPtr
-        Public hIcon As IntPtr
-
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=128)>
-        Public szTip As String
-
-        Public dwState As Integer
-        Public dwStateMask As Integer
-
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=256)>
-        Public szInfo As String
-
-        Public uTimeout As Integer
-
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=64)>
-        Public szInfoTitle As String
-
-        Public dwInfoFlags As Integer
-    End Structure
-
-    ''' <summary>
-    ''' The shell identifies a tray icon by its window handle and id, so both are read from the
-    ''' NotifyIcon's private "window" and "id" fields. GetField returns Nothing if either name
-    ''' does not match.
+    ''' BalloonMessageTypes values equal ToolTipIcon's, so the enum goes straight across. The
+    ''' timeout of 5 is raised to the framework's minimum; the hide timer takes it down sooner.
     ''' </summary>
     <Description("Displays a notification balloon associated with the specified NotifyIcon control.")>
     Private Shared Sub DisplayBalloon(ByRef NotifyIcon As System.Windows.Forms.NotifyIcon, ByVal BalloonTitle As String, ByVal BaloonText As String, Optional ByVal MessageType As BalloonMessageTypes = BalloonMessageTypes.None)
-        Dim iconData As NOTIFYICONDATA
-        Dim NotifyIconType As Type = GetType(System.Windows.Forms.NotifyIcon)
-        Dim NotifyIconType_Window As System.Reflection.FieldInfo
-        Dim NotifyIconType_ID As System.Reflection.FieldInfo
-        Dim MyNotifyIconWindow As System.Windows.Forms.NativeWindow
-        Dim MyNotifyIconID As Integer
-        Dim worked As Integer
-
-        NotifyIconType_Window = NotifyIconType.GetField("window", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
-        NotifyIconType_ID = NotifyIconType.GetField("id", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
-        MyNotifyIconWindow = CType(NotifyIconType_Window.GetValue(NotifyIcon), System.Windows.Forms.NativeWindow)
-        MyNotifyIconID = CType(NotifyIconType_ID.GetValue(NotifyIcon), Integer)
-
-        iconData.szTip = ""
-        iconData.dwState = 0
-        iconData.dwStateMask = 0
-        iconData.hIcon = IntPtr.Zero
-        iconData.uCallbackMessage = New IntPtr(&H200) 'WM_MOUSEMOVE
-
-        iconData.uID = MyNotifyIconID
-        iconData.hwnd = MyNotifyIconWindow.Handle
-        iconData.szInfo = BaloonText
-        iconData.szInfoTitle = BalloonTitle
-        ' Only NIF_INFO is set, so the shell reads just the balloon fields. The tip, icon and
-        ' callback message set on the icon are left as they are.
-        iconData.uFlags = CInt(NIF_INFO)
-        ' Marshal.SizeOf measures the fixed marshalled layout, so the size does not depend on
-        ' the string lengths.
-        iconData.cbSize = Marshal.SizeOf(iconData)
-        ' BalloonMessageTypes values equal the NIIF_ constants, so the enum goes straight into
-        ' dwInfoFlags.
-        iconData.dwInfoFlags = MessageType
-        iconData.uTimeout = 5
-
-        worked = Shell_NotifyIconA(NIM_MODIFY, iconData)
+        NotifyIcon.ShowBalloonTip(5, BalloonTitle, BaloonText, CType(MessageType, ToolTipIcon))
     End Sub
 
+    ''' <summary>
+    ''' Hiding the icon takes its balloon down with it; the icon is then shown again.
+    ''' </summary>
     <Description("Hides any notification balloon associated with the specified NotifyIcon control.")>
     Private Shared Sub HideBalloon(ByRef NotifyIcon As System.Windows.Forms.NotifyIcon)
-        Dim iconData As NOTIFYICONDATA
-        Dim NotifyIconType As Type = GetType(System.Windows.Forms.NotifyIcon)
-        Dim NotifyIconType_Window As System.Reflection.FieldInfo
-        Dim NotifyIconType_ID As System.Reflection.FieldInfo
-        Dim MyNotifyIconWindow As System.Windows.Forms.NativeWindow
-        Dim MyNotifyIconID As Integer
-        Dim worked As Integer
-
-        NotifyIconType_Window = NotifyIconType.GetField("window", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
-        NotifyIconType_ID = NotifyIconType.GetField("id", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
-        MyNotifyIconWindow = CType(NotifyIconType_Window.GetValue(NotifyIcon), System.Windows.Forms.NativeWindow)
-        MyNotifyIconID = CType(NotifyIconType_ID.GetValue(NotifyIcon), Integer)
-
-        iconData.szTip = ""
-        iconData.dwState = 0
-        iconData.dwStateMask = 0
-        iconData.hIcon = IntPtr.Zero
-        iconData.uCallbackMessage = New IntPtr(&H200) 'WM_MOUSEMOVE
-        iconData.uID = MyNotifyIconID
-        iconData.hwnd = MyNotifyIconWindow.Handle
-        ' A NIM_MODIFY with NIF_INFO and empty balloon text removes the balloon from the icon.
-        iconData.szInfo = ""
-        iconData.szInfoTitle = ""
-        iconData.uFlags = CInt(NIF_INFO)
-        iconData.cbSize = Marshal.SizeOf(iconData)
-        iconData.dwInfoFlags = 0
-        iconData.uTimeout = 5
-
-        worked = Shell_NotifyIconA(NIM_MODIFY, iconData)
+        If NotifyIcon.Visible Then NotifyIcon.Visible = False : NotifyIcon.Visible = True
     End Sub
 
     Private WithEvents timerEvent As New System.Windows.Forms.Timer

@@ -1,6 +1,5 @@
 Imports TIC
-Namespace Global.CameraControl
-Partial Public Class MainForm
+Partial Public Class gui
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -9,7 +8,7 @@ Partial Public Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(MainForm))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(gui))
         Me.ticMainMenu = New System.Windows.Forms.MainMenu
         Me.menuCamera = New System.Windows.Forms.MenuItem
         Me.mItmSetDateTime = New System.Windows.Forms.MenuItem
@@ -1070,4 +1069,3 @@ Partial Public Class MainForm
     End Sub
 
 End Class
-End Namespace
