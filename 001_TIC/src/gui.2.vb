@@ -94,10 +94,12 @@ Partial Public Class gui
         mItmEnableLog.Checked = False
 
         ' set default directoies
+        With New Utilities.TicBuild.Config
             ' Both paths are reset on every start, which overrides any value set earlier in the
             ' process.
-        Utilities.TicBuild.Config.customInitFilePath = "C:\"
-        Utilities.TicBuild.Config.customSplashScreenPath = "C:\"
+            .customInitFilePath = "C:\"
+            .customSplashScreenPath = "C:\"
+        End With
 
         ' Refreshes the Windows Form to visualize that never changing buttons etc.. tooltips, etc..
         Me.Refresh()
