@@ -1115,7 +1115,8 @@ Public Class frmStatusReport
         aboutDlg = Nothing
 
         ' GUI version
-        statusInfoValue.Add(Version.GetOSVersion.ToString() + " (" + osVer + "-bit)")
+        ' GetOSVersion gives Nothing for a system it does not list, so it is joined without ToString.
+        statusInfoValue.Add(Version.GetOSVersion() + " (" + osVer + "-bit)")
         ' Values follow getGUIName: OS, GUI version, issue reference, release date, framework,
         ' DLL.
         statusInfoValue.Add(Version.getGUIVersion.ToString())

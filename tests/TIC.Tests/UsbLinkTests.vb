@@ -1,5 +1,4 @@
 Imports System.Threading
-Imports TIC
 Imports UsbRegistration
 Imports Utilities.Time
 
@@ -12,6 +11,7 @@ Public Class UiThread
 
     Public ReadOnly Notifier As Notify
     Private ReadOnly ui As Thread
+    Private closing As Boolean
 
     Public Sub New()
         Dim made As Notify = Nothing
@@ -19,7 +19,10 @@ Public Class UiThread
         ui = New Thread(Sub()
                             made = GuiFactory.getInstance.getNotifier
                             ready.Set()
-                            Application.Run()
+                            While Not closing
+                                Application.DoEvents()
+                                Thread.Sleep(5)
+                            End While
                         End Sub)
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
@@ -32,19 +35,25 @@ Public Class UiThread
         Notifier.Invoke(New MethodInvoker(Sub()
                                               Notifier.Dispose()
                                               GuiFactory.getInstance.Dispose()
-                                              Application.ExitThread()
                                           End Sub))
+        closing = True
         ui.Join(5000)
     End Sub
 
+End Class
+
+''' <summary>GuiFactory's gui is one per process, so tests that use it join this collection.</summary>
+<CollectionDefinition("UI")>
+Public Class UiCollection
+    Implements ICollectionFixture(Of UiThread)
 End Class
 
 ''' <summary>
 ''' The USB link (UsbSiLabs, UsbIOWrapper) under TicCommands as Notify.connect builds it, with the
 ''' stand-in camera at the other end.
 ''' </summary>
+<Collection("UI")>
 Public Class UsbLinkTests
-    Implements IClassFixture(Of UiThread)
 
     Private ReadOnly notifier As Notify
 
