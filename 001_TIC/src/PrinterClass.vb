@@ -7,7 +7,6 @@ Public Class PrinterClass
 
 #Region " Variables "
 
-    Private printDoc As Printing.PrintDocument
     Private grid As DataGrid
     ''' <summary>
     ''' The next row to print. It goes back to 0 once the last row is printed, so each print run
@@ -22,10 +21,9 @@ Public Class PrinterClass
     ''' <summary>
     ''' Purpose: binds the printer object to the document that prints and the grid it prints
     ''' </summary>
-    ''' <param name="document">the document whose page settings give the page size and margins</param>
+    ''' <param name="document">the document that prints; its page settings are not read, as Mono throws on them where no printer is installed</param>
     ''' <param name="dataGrid">the grid whose table is printed</param>
     Public Sub New(ByVal document As Printing.PrintDocument, ByVal dataGrid As DataGrid)
-        printDoc = document
         grid = dataGrid
     End Sub
 
@@ -38,19 +36,20 @@ Public Class PrinterClass
     ''' <returns>True while rows remain for another page</returns>
     Public Function Print(ByVal g As Graphics, ByVal x As Single, ByVal y As Single) As Boolean
         Dim view As DataView = getView()
-        Dim pageBounds As Rectangle = printDoc.DefaultPageSettings.Bounds
-        Dim pageMargins As Printing.Margins = printDoc.DefaultPageSettings.Margins
+        ' The page is the area the graphics draws on: the printer's page or the preview's bitmap
+        Dim page As RectangleF = g.VisibleClipBounds
         Dim columnWidth, headerHeight, rowHeight, bottom As Single
         Dim rowsOnPage, i As Integer
         Dim rowCell As Cell
 
         If view Is Nothing OrElse view.Table.Columns.Count = 0 Then Return False
 
-        ' The columns share the width from x to the right margin.
-        columnWidth = (pageBounds.Right - pageMargins.Right - x) / view.Table.Columns.Count
+        ' The columns share the width from x to as far from the right edge as x is from the left,
+        ' and the rows stop as far from the bottom edge.
+        columnWidth = (page.Right - 2 * x) / view.Table.Columns.Count
         headerHeight = grid.HeaderFont.GetHeight(g) + 4
         rowHeight = grid.Font.GetHeight(g) + 4
-        bottom = pageBounds.Bottom - pageMargins.Bottom
+        bottom = page.Bottom - x
 
         ' Headings, repeated on every page
         For i = 0 To view.Table.Columns.Count - 1

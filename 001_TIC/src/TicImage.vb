@@ -134,8 +134,8 @@ Public Class TicImage
     Public Sub clear()
 
         m_image.Dispose()
-        m_pictureData.Remove(m_pictureData)
-        m_rawHeader.Remove(m_rawHeader)
+        m_pictureData.Clear()
+        m_rawHeader.Clear()
 
     End Sub
 
@@ -281,9 +281,9 @@ Public Class TicImage
         Dim LastSlash As Integer
         FileName = FullPath
         ' Strips the folder and the last four characters, so a three-letter extension is assumed:
-        ' "C:\shots\img01.bmp" gives "img01". A path with no backslash is returned whole,
+        ' "C:\shots\img01.bmp" gives "img01". A path with no folder separator is returned whole,
         ' extension included.
-        LastSlash = InStrRev(FullPath, "\")
+        LastSlash = InStrRev(FullPath, IO.Path.DirectorySeparatorChar)
         If LastSlash > 0 Then
             FileName = Mid$(FullPath, LastSlash + 1)
             FileName = Mid$(FileName, 1, FileName.Length - 4)

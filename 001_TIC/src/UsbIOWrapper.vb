@@ -139,8 +139,9 @@ Public Class UsbIOWrapper
         If bar.InvokeRequired Then bar.Invoke(add) Else add()
     End Sub
 
-    ''' <summary>Writes list to the link as it is; bytesWritten gives how many bytes went.</summary>
+    ''' <summary>Writes list to the link as it is, and to the log while it is enabled; bytesWritten gives how many bytes went.</summary>
     Public Sub writeDataSegment(ByRef list As ArrayList, ByRef bytesWritten As Integer)
+        Log.write(String.Join(" ", list.ToArray()))
         bytesWritten = usbConn.writeData(list)
         If bytesWritten < list.Count Then Throw New SiLabsException(SiLabsException.Reason.NOT_ALL_DATA_REQUESTED_WAS_WRITTEN)
     End Sub

@@ -43,9 +43,10 @@ Partial Public Class frmEngineering
     End Sub
 
     ''' <summary>
-    ''' The form is never disposed here: every path either cancels the close or hides the window, so
-    ''' the same instance can be shown again. The histogram, RTC and kill-pixel modes are exited
-    ''' before the save prompt, so they are left even when the user then cancels.
+    ''' The form is shown with ShowDialog, so a close that is not cancelled hides it without
+    ''' disposing it (cancelling and hiding it here instead leaves Mono's modal loop holding the
+    ''' input). The histogram, RTC and kill-pixel modes are exited before the save prompt, so they
+    ''' are left even when the user then cancels.
     ''' </summary>
     Private Sub frmEngineering_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
@@ -81,8 +82,6 @@ Partial Public Class frmEngineering
         End If
 
         'If we got this far we are being closed
-        e.Cancel = True
-        Me.Hide()
     End Sub
 
     ''' <summary>

@@ -318,7 +318,7 @@ Public Class frmProductionSetupSubAssembly
 			' directory, and a missing file fails the step. P7030CUSTOM uses the configured
 			' path, and a blank path sends only the default splash.
 			If Config.model <> "P7030CUSTOM" Then
-				customSplashImage = Image.FromFile(gui.WorkingDir & "\Production\Splash\CustomSplash.bmp")
+				customSplashImage = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "CustomSplash.bmp"))
 			Else
 				If Config.customSplashScreenPath <> "" Then
 					customSplashImage = Image.FromFile(Config.customSplashScreenPath)
@@ -328,13 +328,13 @@ Public Class frmProductionSetupSubAssembly
 			End If
 
 			If Config.model = "P7030" Or Config.model = "P7030CUSTOM" Then
-				defaultSplashImage = Image.FromFile(gui.WorkingDir & "\Production\Splash\DefaultSplash.bmp")
+				defaultSplashImage = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "DefaultSplash.bmp"))
 
 			ElseIf Config.model = "P7009" Then
-				defaultSplashImage = Image.FromFile(gui.WorkingDir & "\Production\Splash\Argus4_9Hz.bmp")
+				defaultSplashImage = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "Argus4_9Hz.bmp"))
 
 			Else
-				defaultSplashImage = Image.FromFile(gui.WorkingDir & "\Production\Splash\Argus4_Lite.bmp")
+				defaultSplashImage = Image.FromFile(IO.Path.Combine(gui.WorkingDir, "Production", "Splash", "Argus4_Lite.bmp"))
 
 			End If
 			' Check Image size is correct. If not, incorrect image as been selected or the file has been tampered with

@@ -4,6 +4,7 @@ Imports System.Diagnostics
 Module main
 
     Private siMutex As Mutex
+    Private siLock As IO.FileStream
     Private LocRM As System.Resources.ResourceManager = New System.Resources.ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
 
     ''' <summary>
@@ -19,9 +20,11 @@ Module main
         Dim frm As New frmAbout(True)
         Dim modulename As String = Process.GetCurrentProcess.MainModule.ModuleName
         Dim pName As String = System.IO.Path.GetFileNameWithoutExtension(modulename)
-        ' Refresh paints the splash now, since no message loop runs until Application.Run.
+        ' Refresh and DoEvents paint the splash and its about panel now, since no message loop
+        ' runs until Application.Run.
         frm.Show()
         frm.Refresh()
+        Application.DoEvents()
 
         Dim gui As gui = GuiFactory.getInstance
         gui.setSplash(frm)
@@ -52,8 +55,16 @@ Module main
         'prevent startup of multiple instances of the gui
         siMutex = New Mutex(True, "ARGUS_FC_MUTEX")
         ' WaitOne(0) returns at once. False means another process holds the named mutex, and
-        ' the form is not started.
-        If siMutex.WaitOne(0, False) = False Then
+        ' the form is not started. Mono shares no named mutex between processes, so a lock on a
+        ' file of that name in the temp folder, held until the process ends, counts as well.
+        Dim running As Boolean = siMutex.WaitOne(0, False) = False
+        Try
+            siLock = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath, "ARGUS_FC_MUTEX"), IO.FileMode.OpenOrCreate)
+            siLock.Lock(0, 1)
+        Catch ex As IO.IOException
+            running = True
+        End Try
+        If running Then
             MessageBox.Show("Please close all Argus 4 software and try again")
         Else
 

@@ -42,7 +42,8 @@ Public Class Notify
     End Sub
 
     Private Sub Notify_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Hide()
+        ' Hide is queued: a form made visible shows after its Load returns.
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         notifyIcon.ContextMenu = contextMenu
 
 

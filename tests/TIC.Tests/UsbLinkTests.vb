@@ -18,6 +18,7 @@ Public Class UiThread
         Dim ready As New ManualResetEvent(False)
         ui = New Thread(Sub()
                             made = GuiFactory.getInstance.getNotifier
+                            SynchronizationContext.SetSynchronizationContext(New UiContext(made))
                             ready.Set()
                             While Not closing
                                 Application.DoEvents()
@@ -31,7 +32,12 @@ Public Class UiThread
         Notifier = made
     End Sub
 
+    ''' <summary>
+    ''' The balloons that connect shows hide themselves after 5 seconds; their timers must be done
+    ''' before the tray icon goes.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.Sleep(5500)
         Notifier.Invoke(New MethodInvoker(Sub()
                                               Notifier.Dispose()
                                               GuiFactory.getInstance.Dispose()
@@ -39,6 +45,33 @@ Public Class UiThread
         closing = True
         ui.Join(5000)
     End Sub
+
+    ''' <summary>
+    ''' Posts to the UI thread through the notifier, so BackgroundWorker ends there; Mono's own
+    ''' WinForms context posts to whichever thread used WinForms first.
+    ''' </summary>
+    Private Class UiContext
+        Inherits SynchronizationContext
+
+        Private ReadOnly target As Control
+
+        Public Sub New(ByVal target As Control)
+            Me.target = target
+        End Sub
+
+        Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
+            target.BeginInvoke(d, state)
+        End Sub
+
+        Public Overrides Sub Send(ByVal d As SendOrPostCallback, ByVal state As Object)
+            target.Invoke(d, state)
+        End Sub
+
+        Public Overrides Function CreateCopy() As SynchronizationContext
+            Return Me
+        End Function
+
+    End Class
 
 End Class
 
@@ -110,13 +143,13 @@ Public Class UsbLinkTests
                                               bar.Maximum = 38436
                                           End Sub))
         Dim image As TicImage = cmd.getPicture(2)
-        ' Picture 2 of the stand-in: taken 2 March 2012 at 11:10:20, temperature 40 + row \ 4 + 2.
+        ' Picture 2 of the stand-in: taken 2 March 2012 at 11:10:20, temperature row \ 2 + 2.
         Assert.Equal(2L, image.Header.UniqueID)
         Assert.Equal(2012, image.Header.DateYears)
         Assert.Equal(New Integer() {11, 10, 20}, New Integer() {image.Header.TimeHours, image.Header.TimeMin, image.Header.TimeSecs})
         Assert.Equal(19200, image.Temperature.Count)
-        Assert.Equal(42, CInt(image.Temperature(0)))
-        Assert.Equal(71, CInt(image.Temperature(19199)))
+        Assert.Equal(2, CInt(image.Temperature(0)))
+        Assert.Equal(61, CInt(image.Temperature(19199)))
         Assert.Equal(38436, bar.Value)
     End Sub
 

@@ -1,0 +1,210 @@
+Imports System.IO
+Imports System.Resources
+Imports UsbRegistration
+Imports Utilities.Time
+
+''' <summary>
+''' The Camera menu's forms over the stand-in camera: Set Date/Time, Display Settings, the Status
+''' Report with its CSV and PrinterClass, and the splash editor.
+''' </summary>
+<Collection("UI")>
+Public Class CameraMenuTests
+
+    Private ReadOnly notifier As Notify
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-camera-" & Guid.NewGuid.ToString("N"))
+    Private Shared ReadOnly strings As New ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
+
+    ''' <summary>Connects as the program does at start, with the camera's customer display defaults.</summary>
+    Public Sub New(ByVal ui As UiThread)
+        notifier = ui.Notifier
+        Directory.CreateDirectory(folder)
+        Camera.Plug()
+        onUi(Sub() notifier.connect(False))
+        Notify.TicCmdObj.restoreDisplayDefaults(True)
+    End Sub
+
+    Private Sub onUi(ByVal work As MethodInvoker)
+        notifier.Invoke(work)
+    End Sub
+
+    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function descendants(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(descendants(k)))
+    End Function
+
+    ''' <summary>
+    ''' From a UI timer, answers the next modal boxes in turn: a file dialog with its file, a message
+    ''' box (Nothing) with its default button. Gives the boxes' captions.
+    ''' </summary>
+    Private Shared Function answer(ByVal ParamArray files As String()) As List(Of String)
+        Dim captions As New List(Of String), answered As New List(Of Form)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso Not answered.Contains(f))
+                                   If box Is Nothing Then Return
+                                   answered.Add(box)
+                                   captions.Add(box.Text)
+                                   If answered.Count = files.Length Then timer.Stop()
+                                   For Each name As ComboBox In descendants(box).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                       name.Text = files(answered.Count - 1)
+                                   Next
+                                   CType(box.AcceptButton, Button).PerformClick()
+                               End Sub
+        timer.Start()
+        Return captions
+    End Function
+
+    <Fact>
+    Public Sub ClockSentIsTheClockRead()
+        Notify.TicCmdObj.setRTC(New Rtc(0, 0, 0, 1, 2001, 1))
+        onUi(Sub()
+                 Using form As New frmSetDateTime
+                     form.Show()
+                     found(Of Button)(form, "writeCamera").PerformClick()
+                 End Using
+             End Sub)
+        Dim clock As Rtc = Notify.TicCmdObj.getRTC()
+        Dim read As New DateTime(clock.Years, clock.Months, clock.Days, clock.Hours, clock.Minutes, clock.Seconds)
+        Assert.InRange((DateTime.Now - read).TotalSeconds, -1, 5)
+    End Sub
+
+    <Fact>
+    Public Sub DisplaySettingsSavedAreReadBack()
+        onUi(Sub()
+                 Using form As New frmCustomerSettings
+                     form.Show()
+                     found(Of RadioButton)(form, "optCelUnits").Checked = True
+                     found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = 3
+                     found(Of ComboBox)(form, "cmbTextColour").SelectedItem = "Black"
+                     found(Of CheckBox)(form, "chTempBarVisible").Checked = False
+                     found(Of CheckBox)(form, "chNetwork").Checked = True
+                     found(Of ComboBox)(form, "cmbIPaddress_byte3_LSB").SelectedIndex = 101
+                     found(Of Button)(form, "btnSaveSettings").PerformClick()
+                 End Using
+             End Sub)
+        Dim saved As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(True)
+        Assert.Equal(New Object() {3, DisplaySettings.TEMP_UNITS.CENTIGRADE, DisplaySettings.COLOUR.BLACK, False},
+                     New Object() {saved.Brightness, saved.TempUnits, saved.TextColour, saved.TempBar})
+        Dim network As New DSPParameters
+        network.refresh()
+        Assert.Equal(101, network.IP_address_byte3_LSB)
+        onUi(Sub()
+                 Using form As New frmCustomerSettings
+                     form.Show()
+                     Assert.Equal("Black", found(Of ComboBox)(form, "cmbTextColour").Text)
+                     Assert.Equal("3", found(Of ComboBox)(form, "cmbBrightness").Text)
+                     Assert.True(found(Of RadioButton)(form, "optCelUnits").Checked)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreDefaultsShowsTheDefaultsAndTheIniFilesAddress()
+        Dim lowered As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(True)
+        lowered.Brightness = 2
+        Notify.TicCmdObj.setDisplaySettings(True, lowered.compile)
+        ' Showing the main window runs its Load, which sets the working folder the ini file is read from.
+        onUi(Sub()
+                 GuiFactory.getInstance.Show()
+                 Using form As New frmCustomerSettings
+                     form.Show()
+                     Assert.Equal(2, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
+                     found(Of Button)(form, "btnRestoreDefaults").PerformClick()
+                     Assert.Equal(5, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
+                     Assert.Equal({192, 0, 2, 10}, {"cmbIPaddress_byte0_MSB", "cmbIPaddress_byte1", "cmbIPaddress_byte2", "cmbIPaddress_byte3_LSB"}.Select(Function(n) found(Of ComboBox)(form, n).SelectedIndex))
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StatusReportRowsAndItsCsvHoldTheCamerasValues()
+        Dim file As String = Path.Combine(folder, "report.csv")
+        Dim rows As New Dictionary(Of String, String)
+        onUi(Sub()
+                 Using report As New frmStatusReport
+                     report.Show()
+                     Dim grid As DataGrid = found(Of DataGrid)(report, "grdStatusInfo")
+                     For row As Integer = 0 To 22
+                         rows(CStr(grid.Item(row, 0))) = CStr(grid.Item(row, 1))
+                     Next
+                     answer(file)
+                     report.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                 End Using
+             End Sub)
+        ' The stand-in's DSP version, humidity and heatsink (31 °C, in the default Fahrenheit).
+        Dim expected As New Dictionary(Of String, String) From {
+            {"DSP code version", "2.05"}, {"Humidity now", "40%"}, {"Heatsink temperature now", "88°F"},
+            {"Images stored", Notify.TicCmdObj.getnumPics().ToString}}
+        Dim csv As String() = IO.File.ReadAllLines(file)
+        For Each pair In expected
+            Assert.Equal(pair.Value, rows(pair.Key))
+            Assert.Contains(pair.Key & "," & pair.Value, csv)
+        Next
+        Assert.Contains("Text Colour,White", csv)
+    End Sub
+
+    <Fact>
+    Public Sub PrinterClassPrintsEveryRowOverAsManyPagesAsTheyNeed()
+        Dim table As New DataTable("rows")
+        table.Columns.Add("Name")
+        table.Columns.Add("Value")
+        For i As Integer = 1 To 130
+            table.Rows.Add("", "")
+        Next
+        Dim printed As New List(Of Integer)
+        Using grid As New DataGrid With {.DataSource = table}
+            Dim printer As New PrinterClass(New Printing.PrintDocument, grid)
+            Dim more As Boolean = True
+            While more
+                Using page As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(page)
+                    g.Clear(Color.White)
+                    more = printer.Print(g, 100, 100)
+                    ' Cell borders met down the table's left edge: the heading's top and bottom, then one a row.
+                    Dim lines As Integer = Enumerable.Range(1, 1168).Count(Function(y) page.GetPixel(101, y).R < 128 AndAlso page.GetPixel(101, y - 1).R >= 128)
+                    printed.Add(lines - 2)
+                End Using
+            End While
+        End Using
+        Assert.InRange(printed.Count, 3, 4)
+        Assert.Equal(130, printed.Sum)
+    End Sub
+
+    <Fact>
+    Public Sub SplashUploadSendsThe38424ByteStreamTheCameraKeeps()
+        Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar
+        Notify.TicCmdObj.eraseDSPSplash(True)
+        Assert.False(Notify.TicCmdObj.splashSaved(True))
+        onUi(Sub()
+                 Dim form As New frmCameraSplash
+                 form.Show()
+                 answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
+                 form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                 form.Menu.MenuItems(1).MenuItems(0).PerformClick()
+                 form.Close()
+             End Sub)
+        Assert.Equal(38424, bar.Value)
+        Assert.True(Notify.TicCmdObj.splashSaved(True))
+    End Sub
+
+    <Fact>
+    Public Sub SplashOfTheWrongSizeIsRefused()
+        Dim file As String = Path.Combine(folder, "small.bmp")
+        Using small As New Bitmap(100, 80)
+            small.Save(file, Imaging.ImageFormat.Bmp)
+        End Using
+        onUi(Sub()
+                 Using form As New frmCameraSplash
+                     form.Show()
+                     Dim captions As List(Of String) = answer(file, Nothing)
+                     form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                     Assert.Equal(strings.GetString("ImageFormatErrorTitle"), captions(1))
+                     Assert.Null(found(Of PictureBox)(form, "splashBox").Image)
+                     Assert.False(form.Menu.MenuItems(1).MenuItems(0).Enabled)
+                 End Using
+             End Sub)
+    End Sub
+
+End Class

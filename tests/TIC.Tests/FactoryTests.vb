@@ -1,0 +1,230 @@
+Imports System.IO
+Imports System.Reflection
+Imports UsbRegistration
+
+''' <summary>
+''' The Factory menu over the stand-in camera: the Engineering form's tabs and menus, USB Settings,
+''' and the plug events that reach Notify.WndProc.
+''' </summary>
+<Collection("UI")>
+Public Class FactoryTests
+
+    Private ReadOnly notifier As Notify
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-factory-" & Guid.NewGuid.ToString("N"))
+
+    ''' <summary>Connects as the program does at start.</summary>
+    Public Sub New(ByVal ui As UiThread)
+        notifier = ui.Notifier
+        Directory.CreateDirectory(folder)
+        Camera.Plug()
+        onUi(Sub() notifier.connect(False))
+    End Sub
+
+    Private Sub onUi(ByVal work As MethodInvoker)
+        notifier.Invoke(work)
+    End Sub
+
+    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Shows Engineering as Factory > Engineering does, but without blocking, on one tab.</summary>
+    Private Function engineering(ByVal tab As String) As frmEngineering
+        Dim form As frmEngineering = Nothing
+        onUi(Sub()
+                 form = New frmEngineering
+                 form.Show()
+                 found(Of TabControl)(form, "engineeringTab").SelectedTab = found(Of TabPage)(form, tab)
+             End Sub)
+        Return form
+    End Function
+
+    Private Sub click(ByVal form As Control, ByVal button As String)
+        onUi(Sub() found(Of Button)(form, button).PerformClick())
+    End Sub
+
+    Private Sub close(ByVal form As Form)
+        SaveSettingsPending.State = False
+        onUi(Sub() form.Dispose())
+    End Sub
+
+    ''' <summary>
+    ''' From a UI timer, answers the next modal boxes in turn with their default button, a file
+    ''' dialog with the file given. Gives the boxes' captions.
+    ''' </summary>
+    Private Shared Function answer(ByVal ParamArray files As String()) As List(Of String)
+        Dim captions As New List(Of String)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions)
+                                   If box Is Nothing Then Return
+                                   box.Tag = captions
+                                   captions.Add(box.Text)
+                                   If captions.Count = files.Length Then timer.Stop()
+                                   Dim combo As ComboBox = allOf(Of ComboBox)(box).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If combo IsNot Nothing Then combo.Text = files(captions.Count - 1)
+                                   CType(box.AcceptButton, Button).PerformClick()
+                               End Sub
+        timer.Start()
+        Return captions
+    End Function
+
+    Private Shared Function allOf(Of T As Control)(ByVal c As Control) As IEnumerable(Of T)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) allOf(Of T)(k).Concat(If(TypeOf k Is T, {CType(k, T)}, {})))
+    End Function
+
+    <Fact>
+    Public Sub DspTabAppliesWhatTheCameraThenHolds()
+        Dim form As frmEngineering = engineering("tabDSP")
+        Dim before As New DSPParameters
+        before.refresh()
+        onUi(Sub()
+                 found(Of NumericUpDown)(form, "numSpatialFilterMode").Value = before.Spatial_filter_mode_setting Mod 4 + 1
+                 found(Of NumericUpDown)(form, "numMode1_Upper_Threshold").Value = before.Mode1_upper_threshold + 7
+             End Sub)
+        click(form, "btnDspWrite")
+        Dim after As New DSPParameters
+        after.refresh()
+        Assert.Equal(before.Spatial_filter_mode_setting Mod 4 + 1, after.Spatial_filter_mode_setting)
+        Assert.Equal(before.Mode1_upper_threshold + 7, after.Mode1_upper_threshold)
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub DisplayTabCopiesTheFactoryViewToTheCustomerStore()
+        Dim form As frmEngineering = engineering("tabDisplaySettings")
+        Dim factory As Integer = Notify.TicCmdObj.getDisplaySettings(False).Brightness
+        onUi(Sub() found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = (factory + 3) Mod 8)
+        click(form, "btnCopyDisplaySettings")
+        Assert.Equal((factory + 3) Mod 8, Notify.TicCmdObj.getDisplaySettings(True).Brightness)
+        Assert.Equal(factory, Notify.TicCmdObj.getDisplaySettings(False).Brightness)
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub NetworkTabAppliesTheIpAddressAndKeepsTheMac()
+        Dim form As frmEngineering = engineering("tabNetwork")
+        Dim before As New DSPParameters
+        before.refresh()
+        onUi(Sub() found(Of NumericUpDown)(form, "numIPaddress_byte3_LSB").Value = (before.IP_address_byte3_LSB + 1) Mod 256)
+        click(form, "btnNetworkApply")
+        Dim after As New DSPParameters
+        after.refresh()
+        Assert.Equal((before.IP_address_byte3_LSB + 1) Mod 256, after.IP_address_byte3_LSB)
+        Assert.Equal(before.Mac_address_byte5_LSB, after.Mac_address_byte5_LSB)
+        close(form)
+    End Sub
+
+    ''' <summary>Tables 0, 1, 2 and 6 as TemperatureParameters reads them (TABLE_ID).</summary>
+    <Fact>
+    Public Sub TemperatureTabAppliesWhatTheCameraThenHolds()
+        Dim form As frmEngineering = engineering("tabTemp")
+        onUi(Sub()
+                 found(Of NumericUpDown)(form, "numPeltier_too_hot_temp").Value = 45
+                 found(Of NumericUpDown)(form, "numHumidityWarningThreshold").Value = 61
+             End Sub)
+        click(form, "btnApplyTempSettings")
+        Dim held As New TemperatureParameters
+        held.refresh()
+        Assert.Equal(New Integer() {45, 61, 20}, New Integer() {held.Peltier_too_hot_temp, held.HumidityWarningThreshold, CInt(held.Calibration_Temp)})
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub FactoryCalibrationAsksForTheColdThenTheHotSceneOfTheMode()
+        Notify.TicCmdObj.setAutoSensitivity(False, True, True)
+        Notify.TicCmdObj.setCameraMode(2)
+        Dim form As frmEngineering = engineering("tabCalibration")
+        onUi(Sub() found(Of NumericUpDown)(form, "numCalibColdTemp").Value = 55)
+        Dim boxes As List(Of String) = answer("", "", "", "")
+        click(form, "btnFactoryCal")
+        Assert.Equal({"Factory Calibration", "Factory Calibration - Mode 2", "Factory Calibration - Mode 2", "Factory Calibration"}, boxes)
+        Dim temps As New TemperatureParameters
+        temps.refresh()
+        Assert.Equal(55, temps.Target_temp_first_point)
+        Notify.TicCmdObj.setAutoSensitivity(True, True, True)
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsSavedAsXmlOpenAgainOverTheCamerasValues()
+        Dim form As frmEngineering = engineering("tabDSP")
+        Dim file As String = Path.Combine(folder, "settings.xml")
+        Dim saved As New DSPParameters
+        saved.refresh()
+        answer(file, "")
+        onUi(Sub() form.Menu.MenuItems(0).MenuItems(2).PerformClick())
+        Notify.TicCmdObj.setSpatialFilter(True, saved.Spatial_filter_mode_setting Mod 4 + 1)
+        answer(file, "")
+        onUi(Sub() form.Menu.MenuItems(0).MenuItems(0).PerformClick())
+        Assert.Equal(saved.Spatial_filter_mode_setting, CInt(found(Of NumericUpDown)(form, "numSpatialFilterMode").Value))
+        Assert.Equal(saved.Mode2_return_threshold, CInt(found(Of NumericUpDown)(form, "numMode2_Return_Threshold").Value))
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub PixelKilledInKillPixelModeIsListedUntilRestored()
+        Dim form As frmEngineering = engineering("tabPixel")
+        Dim grid As DataGrid = found(Of DataGrid)(form, "killPixDataGrid")
+        click(form, "cmdEnterCorrection")
+        onUi(Sub()
+                 found(Of NumericUpDown)(form, "numRows").Value = 12
+                 found(Of NumericUpDown)(form, "numCols").Value = 34
+             End Sub)
+        click(form, "btnKillPixel")
+        Assert.Equal({12, 34}, Notify.TicCmdObj.getKilledPixels().Cast(Of Object).Select(Function(v) CInt(v)).Take(2))
+        onUi(Sub()
+                 ' The mouse over the first row picks the pixel that Restore acts on.
+                 Dim cell As Rectangle = grid.GetCellBounds(0, 1)
+                 GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0)})
+                 grid.ContextMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = "Restore").PerformClick()
+             End Sub)
+        Assert.Equal(0, CType(grid.DataSource, DataSet).Tables(0).Rows.Count)
+        Assert.Equal(255, CInt(Notify.TicCmdObj.getKilledPixels()(0)))
+        click(form, "cmdExitCorrection")
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedSettingsAsksAndClosesOnTheDefaultAnswer()
+        Dim form As frmEngineering = engineering("tabCalibration")
+        click(form, "btnUpdateDynCalRate")
+        Assert.True(SaveSettingsPending.State)
+        Dim boxes As List(Of String) = answer("")
+        onUi(Sub() form.Close())
+        Assert.Single(boxes)
+        Assert.False(SaveSettingsPending.State)
+        Assert.False(form.Visible)
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub UsbSettingsDisconnectsAndIgnoresPlugEventsUntilClosed()
+        Dim usb As New CameraControl.frmEEPROM
+        onUi(Sub() usb.Show())
+        Assert.Equal(ConnectionState.State.disconnected, ConnectionState.CurrentState)
+        Camera.Unplug()
+        Camera.Plug()
+        onUi(Sub() Application.DoEvents())
+        Assert.Equal(ConnectionState.State.disconnected, ConnectionState.CurrentState)
+        onUi(Sub() usb.Close())
+        Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
+        Assert.True(Eeprom.isUSBState)
+    End Sub
+
+    <Fact>
+    Public Sub UnplugAndPlugTurnTheStatusTrayAndCameraFeaturesOffAndOn()
+        Dim gui As gui = GuiFactory.getInstance
+        Dim shown As Func(Of String, Boolean) = Function(text) Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Text = text)
+        For Each plugged As Boolean In {False, True}
+            If plugged Then Camera.Plug() Else Camera.Unplug()
+            onUi(Sub() Application.DoEvents())
+            Dim state As String = If(plugged, "Camera connected", "Camera disconnected")
+            Assert.Equal(state, CType(found(Of Control)(gui, "statusBar"), StatusBar).Panels(0).Text)
+            Assert.True(shown(state))
+            Assert.Equal(plugged, found(Of Control)(gui, "grpCameraImg").Enabled)
+            Assert.Equal(plugged, gui.Menu.MenuItems(1).MenuItems(1).Enabled)
+        Next
+    End Sub
+
+End Class

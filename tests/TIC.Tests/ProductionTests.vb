@@ -1,0 +1,277 @@
+Imports System.IO
+Imports UsbRegistration
+Imports TicControlLibrary
+
+''' <summary>
+''' The Camera Setup menu's production forms over the stand-in camera, with "No Player Required" as
+''' the video player unless a test chooses one.
+''' </summary>
+<Collection("UI")>
+Public Class ProductionTests
+    Implements IDisposable
+
+    Private ReadOnly notifier As Notify
+    Private timer As Windows.Forms.Timer
+    ''' <summary>The messages of the popups shown.</summary>
+    Private ReadOnly popups As New List(Of String)
+    ''' <summary>What a file dialog is given.</summary>
+    Private dialogFile As String
+
+    ''' <summary>
+    ''' Connects as the program does at start, shows the main window (its Load sets the working
+    ''' folder) and answers each modal box on top as it opens: a file dialog with dialogFile, else
+    ''' the first of Yes, OK and Close it has.
+    ''' </summary>
+    Public Sub New(ByVal ui As UiThread)
+        notifier = ui.Notifier
+        SaveSetting(Application.ProductName, "Video Player", "Streamer", "NO PLAYER")
+        Camera.Plug()
+        Dim seen As New List(Of Form)
+        Dim answer As EventHandler = Sub()
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
+                                   If box Is Nothing OrElse seen.Contains(box) Then Return
+                                   seen.Add(box)
+                                   If TypeOf box Is PopupMessage Then popups.Add(CType(box, PopupMessage).Message)
+                                   If TypeOf box Is PopupErrorMessage Then popups.Add(CType(box, PopupErrorMessage).Message)
+                                   Dim all As List(Of Control) = descendants(box).ToList
+                                   For Each name As ComboBox In all.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                       name.Text = dialogFile
+                                   Next
+                                   Dim reply As Button = If(all.OfType(Of ComboBox).Any, CType(box.AcceptButton, Button),
+                                       {"Yes", "OK", "Close"}.Select(Function(t) all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = t)).FirstOrDefault(Function(b) b IsNot Nothing))
+                                   If reply IsNot Nothing Then reply.PerformClick()
+                               End Sub
+        onUi(Sub()
+                 notifier.connect(False)
+                 GuiFactory.getInstance.Show()
+                 timer = New Windows.Forms.Timer With {.Interval = 50}
+                 AddHandler timer.Tick, answer
+                 timer.Start()
+             End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        onUi(Sub() timer.Stop())
+        DeleteSetting(Application.ProductName, "Video Player")
+    End Sub
+
+    Private Sub onUi(ByVal work As MethodInvoker)
+        notifier.Invoke(work)
+    End Sub
+
+    Private Shared Function descendants(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(descendants(k)))
+    End Function
+
+    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Shows the form, runs the work on it and closes it, on the UI thread.</summary>
+    Private Sub run(ByVal form As Form, ByVal work As Action(Of Form))
+        onUi(Sub()
+                 Using form
+                     form.Show()
+                     work(form)
+                 End Using
+             End Sub)
+    End Sub
+
+    Private Sub click(ByVal form As Form, ByVal ParamArray buttons As String())
+        For Each name As String In buttons
+            found(Of Button)(form, name).PerformClick()
+        Next
+    End Sub
+
+    Private Shared Sub waitFor(ByVal state As ConnectionState.State)
+        Dim waited As Stopwatch = Stopwatch.StartNew()
+        While ConnectionState.CurrentState <> state AndAlso waited.ElapsedMilliseconds < 5000
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    Private Shared Function commandLine(ByVal process As Process) As String
+        Try
+            Return File.ReadAllText("/proc/" & process.Id & "/cmdline")
+        Catch ex As Exception
+            Return ""       ' ended meanwhile
+        End Try
+    End Function
+
+    Private Shared Function statusReport() As ArrayList
+        Return Notify.TicCmdObj.getStatusReport()
+    End Function
+
+    <Fact>
+    Public Sub EachBuildTypeSendsItsCsvToBothDisplaySettings()
+        ' Button, model, and from its CSV: spot sensor shown, colour theme, IR colour scheme authorised.
+        For Each build As Object() In {New Object() {"btnArgus4Standard", "P7030", True, 2, True}, New Object() {"btnArgus49HERTZ", "P7009", True, 2, True},
+                                      New Object() {"btnArgus4LiteBasic", "P7030_LT", False, 0, False}, New Object() {"btnArgus4Spot", "P7030_LT_S", True, 0, False},
+                                      New Object() {"btnArgus4LiteColour", "P7030_LT_C", False, 2, True}, New Object() {"btnArgus4SpotColour", "P7030_LT_SC", True, 2, True}}
+            Dim form As New frmProductionTicBuildType
+            run(form, Sub(f) click(f, CStr(build(0))))
+            Assert.True(CBool(form.ticBuildVerdict))
+            Assert.Equal(build(1), Utilities.TicBuild.Config.model)
+            For Each customer As Boolean In {False, True}
+                Dim shown As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(customer)
+                Assert.Equal(build.Skip(2), New Object() {shown.SpotSensor, CInt(shown.ColourTheme), shown.IRColourSchemeAuthorisation})
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartingValuesSaveTheSerialNumberItsMacAndTheIniFilesAddress()
+        Notify.TicCmdObj.setSerialNumber(7)
+        run(New frmProductionStartingValuesTest, Sub(f)
+                                                     Assert.Equal(0D, found(Of TicSpinner)(f, "numSerialNum").Value)
+                                                     found(Of TicSpinner)(f, "numSerialNum").Value = 4321
+                                                     click(f, "btnSave")
+                                                 End Sub)
+        Dim report As ArrayList = statusReport()
+        Assert.Equal(4321, Utilities.Conversion.DataType.unsignedWordToInt(CByte(report(12)), CByte(report(13))))
+        Dim dsp As New DSPParameters
+        dsp.refresh()
+        Assert.Equal({0, &H18, &H28, 0, &H10, &HE1}, {dsp.Mac_address_byte0_MSB, dsp.Mac_address_byte1, dsp.Mac_address_byte2, dsp.Mac_address_byte3, dsp.Mac_address_byte4, dsp.Mac_address_byte5_LSB})
+        Assert.Equal({192, 0, 2, 10}, {dsp.IP_address_byte0_MSB, dsp.IP_address_byte1, dsp.IP_address_byte2, dsp.IP_address_byte3_LSB})
+        Dim mode As New ModeParameters
+        mode.refresh()
+        Assert.Equal(15080, CInt(mode.Vskimming_mode0))
+        Dim viewed As New frmProductionViewReportTest
+        run(viewed, Sub(f)
+                        Assert.Equal({"4321", "00:18:28:00:10:E1"}, {found(Of TextBox)(f, "txtSerialNum").Text, found(Of TextBox)(f, "txtMACaddress").Text})
+                        click(f, "btnPass")
+                    End Sub)
+        Assert.True(CBool(viewed.viewReportVerdict))
+    End Sub
+
+    <Fact>
+    Public Sub SelfTestPassesOnTheCamerasReadings()
+        Dim test As New frmProductionSelfTest
+        run(test, Sub(f) Assert.True(CBool(test.Pass)))
+        Assert.Contains("Highest Humidity Record Reset.", popups)
+    End Sub
+
+    <Fact>
+    Public Sub SelfTestFailsWhenTheSensorIsOutsideItsWindow()
+        Camera.SENSOR = 34
+        Try
+            Dim test As New frmProductionSelfTest
+            run(test, Sub(f)
+                          Assert.Equal({"FAIL", "PASS"}, {found(Of Button)(f, "btnSensorResult").Text, found(Of Button)(f, "btnHeatsinkResult").Text})
+                          Assert.False(CBool(test.Pass))
+                      End Sub)
+        Finally
+            Camera.SENSOR = 30
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SerialNumberCheckNeedsOneTo65535()
+        For Each serial As Integer In {0, 65535}
+            Notify.TicCmdObj.setSerialNumber(serial)
+            Dim check As New frmProductionSerialNumTest
+            run(check, Sub(f) click(f, "btnOK"))
+            Assert.Equal(serial <> 0, check.TestVerdict)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SealedCameraSetsUpCalibratesAndRunsNormally()
+        run(New frmProductionSetupSealedCamera, Sub(f)
+                                                    click(f, "btnMode0SensorSetup", "btnMode0Test")
+                                                    Assert.Equal({"PASS", "PASS"}, {found(Of Button)(f, "btnMode0SensorSetupResult").Text, found(Of Button)(f, "btnMode0Result").Text})
+                                                    Assert.True(found(Of Button)(f, "btnMode1SensorSetup").Enabled)
+                                                    click(f, "btnNormalRunning")
+                                                    Assert.Equal("PASS", found(Of Button)(f, "btnNormalRunningResult").Text)
+                                                End Sub)
+        Assert.Contains("Dynamic Calibration Switched On", popups)
+    End Sub
+
+    <Fact>
+    Public Sub ModeZeroCalibrationFailsOnADeadPixelGroup()
+        Notify.TicCmdObj.killPixel(10, 10)
+        Notify.TicCmdObj.killPixel(10, 11)
+        Try
+            run(New frmProductionSetupSealedCamera, Sub(f) Assert.False(CType(f, frmProductionSetupSealedCamera).setSensorBiase(0)))
+        Finally
+            Notify.TicCmdObj.restorePixel(10, 10)
+            Notify.TicCmdObj.restorePixel(10, 11)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HeatsinkFixWritesAndVerifiesItsLimits()
+        Dim limits As New TemperatureParameters
+        limits.refresh()
+        Notify.TicCmdObj.setPeltierController(limits.Peltier_on, 45, 70, limits.Ulis_30deg_ref_val)
+        run(New frmBugFixSensorHeatsinkTemperature, Sub(f) click(f, "btnSave"))
+        limits.refresh()
+        Assert.Equal({60, 80}, {limits.Peltier_too_hot_temp, limits.Heatsink_too_hot_temp})
+        Assert.Contains("Verify PASSED", popups)
+    End Sub
+
+    <Fact>
+    Public Sub ChosenVideoPlayerIsTheOneLaunched()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "tic-player-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(folder)
+        dialogFile = Path.Combine(folder, "VideoPlayer.exe")
+        File.Copy("VideoPlayer.exe", dialogFile)
+        run(New frmProductionVideoPlayer, Sub(f) click(f, "btnYes"))
+        onUi(Sub() Call New VideoPlayer().launch())
+        Dim player As Process = Nothing, waited As Stopwatch = Stopwatch.StartNew()
+        While player Is Nothing AndAlso waited.ElapsedMilliseconds < 10000
+            player = Process.GetProcesses().FirstOrDefault(Function(p) commandLine(p).Contains(dialogFile))
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.NotNull(player)
+        player.Kill()
+    End Sub
+
+    <Fact>
+    Public Sub SubassemblyEnablesItsStepsOnlyForTheCamerasUsbIds()
+        run(New frmProductionSetupSubAssembly, Sub(f)
+                                                   Assert.Equal("PASS", found(Of Button)(f, "btnUSBsetupResult").Text)
+                                                   Assert.True(found(Of Button)(f, "btnSetStartingValues").Enabled)
+                                               End Sub)
+        Camera.Unplug()
+        waitFor(ConnectionState.State.disconnected)
+        Try
+            run(New frmProductionSetupSubAssembly, Sub(f)
+                                                       Assert.False(found(Of Button)(f, "btnUSBsetupResult").Visible)
+                                                       Assert.False(found(Of Button)(f, "btnSetStartingValues").Enabled)
+                                                   End Sub)
+        Finally
+            Camera.Plug()
+            waitFor(ConnectionState.State.connected)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DownloadShowsThePictureAtLocationTwoBeforeTheVerdict()
+        While Notify.TicCmdObj.getnumPics() < 2
+            Notify.TicCmdObj.captureImage()
+        End While
+        Dim download As New frmProductionDownloadImageTest
+        run(download, Sub(f)
+                          Assert.False(found(Of Button)(f, "btnPass").Enabled)
+                          click(f, "btnDownload")
+                          Assert.NotNull(found(Of PictureBox)(f, "picBox").Image)
+                          click(f, "btnPass")
+                      End Sub)
+        Assert.True(CBool(download.Pass))
+    End Sub
+
+    <Fact>
+    Public Sub LiteShowsTheHumidityAndPassesItsSelfTest()
+        Dim humidity As New frmMeasureHumidity
+        run(humidity, Sub(f)
+                          Assert.Equal(statusReport()(1).ToString, found(Of Label)(f, "lblHumidityTemp").Text)
+                          click(f, "btnPass")
+                      End Sub)
+        Assert.True(humidity.TestResult)
+        Dim test As New frmProductionLiteSelfTest
+        run(test, Sub(f) Assert.True(CBool(test.Pass)))
+        Assert.Equal(statusReport()(1), statusReport()(0))
+    End Sub
+
+End Class
