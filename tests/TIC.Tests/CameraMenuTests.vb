@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Resources
+Imports System.Threading
 Imports UsbRegistration
 Imports Utilities.Time
 
@@ -134,9 +135,9 @@ Public Class CameraMenuTests
                      report.Menu.MenuItems(0).MenuItems(0).PerformClick()
                  End Using
              End Sub)
-        ' The stand-in's DSP version, humidity and heatsink (31 °C, in the default Fahrenheit).
+        ' The stand-in's DSP version, highest humidity and internal temperature (41 °C, in the default Fahrenheit).
         Dim expected As New Dictionary(Of String, String) From {
-            {"DSP code version", "2.05"}, {"Humidity now", "40%"}, {"Heatsink temperature now", "88°F"},
+            {"DSP code version", "2.05"}, {"Highest humidity", "55%"}, {"Highest internal temperature", "106°F"},
             {"Images stored", Notify.TicCmdObj.getnumPics().ToString}}
         Dim csv As String() = IO.File.ReadAllLines(file)
         For Each pair In expected
@@ -144,6 +145,53 @@ Public Class CameraMenuTests
             Assert.Contains(pair.Key & "," & pair.Value, csv)
         Next
         Assert.Contains("Text Colour,White", csv)
+    End Sub
+
+    ''' <summary>Raises a control's event as the mouse does (OnClick, OnDragDrop).</summary>
+    Private Shared Sub raise(ByVal c As Control, ByVal handler As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    <Fact>
+    Public Sub RemoteControlCapturesZoomsStreamsAndShowsADroppedImage()
+        Dim gui As gui = GuiFactory.getInstance
+        Dim count As Integer = Notify.TicCmdObj.getnumPics()
+        notifier.BeginInvoke(New MethodInvoker(Sub() gui.Menu.MenuItems(0).MenuItems(4).PerformClick()))
+        Dim remote As frmRemoteControl = Nothing
+        Dim picture As PictureBox = Nothing
+        Dim shown = Function(check As Func(Of Boolean)) SpinWait.SpinUntil(Function() CBool(notifier.Invoke(check)), 20000)
+        Assert.True(shown(Function()
+                              remote = gui.getRemoteControl
+                              Return remote IsNot Nothing AndAlso remote.Visible
+                          End Function))
+        picture = found(Of PictureBox)(remote, "picBox")
+        onUi(Sub() raise(found(Of Panel)(remote, "panelCaptureImage"), "OnClick", EventArgs.Empty))
+        Assert.True(shown(Function() picture.Image IsNot Nothing))
+        Assert.Equal(count + 1, Notify.TicCmdObj.getnumPics())
+
+        Dim streaming = Function()
+                            Dim dsp As New DSPParameters
+                            dsp.refresh()
+                            Return dsp.MPEG4StreamingVideo
+                        End Function
+        Dim zoomed As Boolean = Notify.TicCmdObj.getDisplaySettings(True).ZoomX2, streamed As Boolean = streaming()
+        Dim states As New List(Of Boolean)
+        For Each button As String In {"panelZoom", "panelZoom", "panelVideo", "panelVideo"}
+            onUi(Sub() raise(found(Of Panel)(remote, button), "OnClick", EventArgs.Empty))
+            states.Add(If(button = "panelZoom", Notify.TicCmdObj.getDisplaySettings(True).ZoomX2, streaming()))
+        Next
+        Assert.Equal({Not zoomed, zoomed, Not streamed, streamed}, states)
+
+        Dim file As String = Path.Combine(folder, "dropped.tic")
+        Notify.TicCmdObj.getPicture(1).save(file)
+        Dim captured As Image = picture.Image
+        onUi(Sub()
+                 raise(picture, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                 remote.Close()
+             End Sub)
+        Dim dropped As Bitmap = New TicImage(file).ImageforDisplay
+        Assert.NotSame(captured, picture.Image)
+        Assert.Equal(dropped.GetPixel(80, 60), CType(picture.Image, Bitmap).GetPixel(80, 60))
     End Sub
 
     <Fact>

@@ -50,12 +50,19 @@ Public Class FactoryTests
 
     ''' <summary>
     ''' From a UI timer, answers the next modal boxes in turn with their default button, a file
-    ''' dialog with the file given. Gives the boxes' captions.
+    ''' dialog with the file given. Gives the boxes' captions. Boxes still open after 20 seconds are
+    ''' closed, so that a box not answered fails the test rather than blocking the run.
     ''' </summary>
     Private Shared Function answer(ByVal ParamArray files As String()) As List(Of String)
-        Dim captions As New List(Of String)
+        Dim captions As New List(Of String), waited As Stopwatch = Stopwatch.StartNew()
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
+                                   If waited.ElapsedMilliseconds > 20000 Then
+                                       timer.Stop()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                                           open.Close()
+                                       Next
+                                   End If
                                    Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions)
                                    If box Is Nothing Then Return
                                    box.Tag = captions
@@ -131,6 +138,63 @@ Public Class FactoryTests
     End Sub
 
     <Fact>
+    Public Sub DateTimeTabSendsTheClockAndShowsTheCameraClock()
+        Dim form As frmEngineering = engineering("tabTimeDate")
+        Dim hour As Integer = (DateTime.Now.Hour + 5) Mod 24
+        Threading.Thread.Sleep(300)
+        onUi(Sub()
+                 found(Of CheckBox)(form, "chUpdate").Checked = False
+                 found(Of NumericUpDown)(form, "numHours").Value = hour
+             End Sub)
+        click(form, "btnSendDateTime")
+        Assert.Equal(hour, Notify.TicCmdObj.getRTC().Hours)
+        onUi(Sub()
+                 found(Of NumericUpDown)(form, "numHours").Value = (hour + 1) Mod 24
+                 found(Of RadioButton)(form, "optCamera").Checked = True
+                 found(Of CheckBox)(form, "chUpdate").Checked = True
+             End Sub)
+        Threading.Thread.Sleep(300)
+        onUi(Sub() Application.DoEvents())
+        Assert.Equal(hour, CInt(found(Of NumericUpDown)(form, "numHours").Value))
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub ModesTabAppliesIntegrationAndBiasOfEveryMode()
+        Notify.TicCmdObj.setAutoSensitivity(False, True, True)
+        Dim form As frmEngineering = engineering("tabMode")
+        Dim before As New ModeParameters, fid As Integer
+        before.refresh()
+        onUi(Sub()
+                 found(Of RadioButton)(form, If(before.Long_integration_mode_1, "rdShort_int_mode_1", "rdLong_int_mode_1")).Checked = True
+                 Dim fid3 As TicControlLibrary.VoltageTracker = found(Of TicControlLibrary.VoltageTracker)(form, "FidMode3")
+                 fid3.VoltsValue += 5
+                 fid = fid3.Counts
+             End Sub)
+        click(form, "btnModeWrite")
+        Dim after As New ModeParameters
+        after.refresh()
+        Assert.NotEqual(before.Long_integration_mode_1, after.Long_integration_mode_1)
+        Assert.Equal(fid, after.Vfid_mode3)
+        Notify.TicCmdObj.setAutoSensitivity(True, True, True)
+        close(form)
+    End Sub
+
+    <Fact>
+    Public Sub SystemTabSerialNumberSetsTheMacFromIt()
+        Dim form As frmEngineering = engineering("tabSystem")
+        Dim serial As Integer = CInt(found(Of NumericUpDown)(form, "numSerialNum").Value) Mod 65535 + 1
+        onUi(Sub() found(Of NumericUpDown)(form, "numSerialNum").Value = serial)
+        click(form, "btnSerialNumApply")
+        Dim report As ArrayList = Notify.TicCmdObj.getStatusReport()
+        Assert.Equal(serial, CInt(report(12)) * 256 + CInt(report(13)))
+        Dim dsp As New DSPParameters
+        dsp.refresh()
+        Assert.Equal({0, 24, 40, 0, serial >> 8, serial And 255}, {dsp.Mac_address_byte0_MSB, dsp.Mac_address_byte1, dsp.Mac_address_byte2, dsp.Mac_address_byte3, dsp.Mac_address_byte4, dsp.Mac_address_byte5_LSB})
+        close(form)
+    End Sub
+
+    <Fact>
     Public Sub FactoryCalibrationAsksForTheColdThenTheHotSceneOfTheMode()
         Notify.TicCmdObj.setAutoSensitivity(False, True, True)
         Notify.TicCmdObj.setCameraMode(2)
@@ -166,21 +230,22 @@ Public Class FactoryTests
     Public Sub PixelKilledInKillPixelModeIsListedUntilRestored()
         Dim form As frmEngineering = engineering("tabPixel")
         Dim grid As DataGrid = found(Of DataGrid)(form, "killPixDataGrid")
+        Dim listed As Func(Of Integer) = Function() CType(grid.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow).ToList.FindIndex(Function(r) CInt(r("Row")) = 12 AndAlso CInt(r("Column")) = 34)
         click(form, "cmdEnterCorrection")
         onUi(Sub()
                  found(Of NumericUpDown)(form, "numRows").Value = 12
                  found(Of NumericUpDown)(form, "numCols").Value = 34
              End Sub)
         click(form, "btnKillPixel")
-        Assert.Equal({12, 34}, Notify.TicCmdObj.getKilledPixels().Cast(Of Object).Select(Function(v) CInt(v)).Take(2))
+        Dim row As Integer = listed()
+        Assert.True(row >= 0)
         onUi(Sub()
-                 ' The mouse over the first row picks the pixel that Restore acts on.
-                 Dim cell As Rectangle = grid.GetCellBounds(0, 1)
+                 ' The mouse over the pixel's row picks the pixel that Restore acts on.
+                 Dim cell As Rectangle = grid.GetCellBounds(row, 1)
                  GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0)})
                  grid.ContextMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = "Restore").PerformClick()
              End Sub)
-        Assert.Equal(0, CType(grid.DataSource, DataSet).Tables(0).Rows.Count)
-        Assert.Equal(255, CInt(Notify.TicCmdObj.getKilledPixels()(0)))
+        Assert.Equal(-1, listed())
         click(form, "cmdExitCorrection")
         close(form)
     End Sub

@@ -125,6 +125,7 @@ Public Class ProductionTests
         run(New frmProductionStartingValuesTest, Sub(f)
                                                      Assert.Equal(0D, found(Of TicSpinner)(f, "numSerialNum").Value)
                                                      found(Of TicSpinner)(f, "numSerialNum").Value = 4321
+                                                     found(Of TicSpinner)(f, "numSerialNum").doValidate()
                                                      click(f, "btnSave")
                                                  End Sub)
         Dim report As ArrayList = statusReport()
