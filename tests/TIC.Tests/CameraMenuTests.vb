@@ -159,7 +159,12 @@ Public Class CameraMenuTests
         notifier.BeginInvoke(New MethodInvoker(Sub() gui.Menu.MenuItems(0).MenuItems(4).PerformClick()))
         Dim remote As frmRemoteControl = Nothing
         Dim picture As PictureBox = Nothing
-        Dim shown = Function(check As Func(Of Boolean)) SpinWait.SpinUntil(Function() CBool(notifier.Invoke(check)), 20000)
+        ' Mono posts a download's completion through one control, made on the first thread that made
+        ' a control: this one if a test outside the "UI" collection ran first. So this thread pumps too.
+        Dim shown = Function(check As Func(Of Boolean)) SpinWait.SpinUntil(Function()
+                                                                               Application.DoEvents()
+                                                                               Return CBool(notifier.Invoke(check))
+                                                                           End Function, 20000)
         Assert.True(shown(Function()
                               remote = gui.getRemoteControl
                               Return remote IsNot Nothing AndAlso remote.Visible

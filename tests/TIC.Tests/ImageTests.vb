@@ -27,13 +27,19 @@ Public Class ImageTests
         notifier.Invoke(work)
     End Sub
 
-    ''' <summary>Connects as the program does at start, and gives the main window an empty canvas.</summary>
+    ''' <summary>
+    ''' Connects as the program does at start, and gives the main window an empty canvas. Its window and the
+    ''' status bar's progress pieces are made on the UI thread, as showing the window does, so that a
+    ''' download's worker reaches them through Invoke.
+    ''' </summary>
     Private Function emptyCanvas() As ThumbnailPanel
         Camera.Plug()
         Dim gui As gui = GuiFactory.getInstance
         onUi(Sub()
                  notifier.connect(False)
-                 Call gui.Handle.ToString()
+                 For Each made As Control In {gui, gui.getProgressBar, gui.getProgInfoBar, gui.getCancelLink}
+                     Call made.Handle.ToString()
+                 Next
                  gui.clearCanvas()
              End Sub)
         Return gui.getThumbPanel

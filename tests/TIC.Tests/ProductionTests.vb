@@ -4,13 +4,16 @@ Imports TicControlLibrary
 
 ''' <summary>
 ''' The Camera Setup menu's production forms over the stand-in camera, with "No Player Required" as
-''' the video player unless a test chooses one.
+''' the video player unless a test chooses one; the player chosen before is kept.
 ''' </summary>
 <Collection("UI")>
 Public Class ProductionTests
     Implements IDisposable
 
     Private ReadOnly notifier As Notify
+    ''' <summary>Under Mono, Application.ProductName is that of the calling assembly: TIC's for its settings.</summary>
+    Private Shared ReadOnly product As String = GetType(gui).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyProductAttribute), False).Cast(Of Reflection.AssemblyProductAttribute).Single.Product
+    Private ReadOnly playerBefore As String = GetSetting(product, "Video Player", "Streamer", "")
     Private timer As Windows.Forms.Timer
     ''' <summary>The messages of the popups shown.</summary>
     Private ReadOnly popups As New List(Of String)
@@ -24,7 +27,7 @@ Public Class ProductionTests
     ''' </summary>
     Public Sub New(ByVal ui As UiThread)
         notifier = ui.Notifier
-        SaveSetting(Application.ProductName, "Video Player", "Streamer", "NO PLAYER")
+        SaveSetting(product, "Video Player", "Streamer", "NO PLAYER")
         Camera.Plug()
         Dim seen As New List(Of Form)
         Dim answer As EventHandler = Sub()
@@ -52,7 +55,7 @@ Public Class ProductionTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         onUi(Sub() timer.Stop())
-        DeleteSetting(Application.ProductName, "Video Player")
+        If playerBefore = "" Then DeleteSetting(product, "Video Player") Else SaveSetting(product, "Video Player", "Streamer", playerBefore)
     End Sub
 
     Private Sub onUi(ByVal work As MethodInvoker)
