@@ -49,13 +49,19 @@ Public Class FactoryTests
     End Sub
 
     ''' <summary>
-    ''' From a UI timer, answers the next modal boxes in turn with their default button, a file
-    ''' dialog with the file given. Gives the boxes' captions. Boxes still open after 20 seconds are
-    ''' closed, so that a box not answered fails the test rather than blocking the run.
+    ''' From a timer on the UI thread (Mono ticks a timer on the thread that starts it), answers the
+    ''' next modal boxes in turn with their default button, a file dialog with the file given. Gives
+    ''' the boxes' captions. Boxes still open after 20 seconds are closed, so that a box not answered
+    ''' fails the test rather than blocking the run.
     ''' </summary>
-    Private Shared Function answer(ByVal ParamArray files As String()) As List(Of String)
+    Private Function answer(ByVal ParamArray files As String()) As List(Of String)
         Dim captions As New List(Of String), waited As Stopwatch = Stopwatch.StartNew()
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        Dim timer As Windows.Forms.Timer = Nothing
+        Dim before As New List(Of Form)
+        onUi(Sub()
+                 timer = New Windows.Forms.Timer With {.Interval = 50}
+                 before.AddRange(Application.OpenForms.Cast(Of Form))
+             End Sub)
         AddHandler timer.Tick, Sub()
                                    If waited.ElapsedMilliseconds > 20000 Then
                                        timer.Stop()
@@ -63,7 +69,7 @@ Public Class FactoryTests
                                            open.Close()
                                        Next
                                    End If
-                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions)
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions AndAlso Not before.Contains(f))
                                    If box Is Nothing Then Return
                                    box.Tag = captions
                                    captions.Add(box.Text)
@@ -72,7 +78,7 @@ Public Class FactoryTests
                                    If combo IsNot Nothing Then combo.Text = files(captions.Count - 1)
                                    CType(box.AcceptButton, Button).PerformClick()
                                End Sub
-        timer.Start()
+        onUi(Sub() timer.Start())
         Return captions
     End Function
 
@@ -265,8 +271,11 @@ Public Class FactoryTests
 
     <Fact>
     Public Sub UsbSettingsDisconnectsAndIgnoresPlugEventsUntilClosed()
-        Dim usb As New CameraControl.frmEEPROM
-        onUi(Sub() usb.Show())
+        Dim usb As CameraControl.frmEEPROM = Nothing
+        onUi(Sub()
+                 usb = New CameraControl.frmEEPROM
+                 usb.Show()
+             End Sub)
         Assert.Equal(ConnectionState.State.disconnected, ConnectionState.CurrentState)
         Camera.Unplug()
         Camera.Plug()

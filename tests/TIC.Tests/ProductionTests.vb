@@ -31,19 +31,19 @@ Public Class ProductionTests
         Camera.Plug()
         Dim seen As New List(Of Form)
         Dim answer As EventHandler = Sub()
-                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
-                                   If box Is Nothing OrElse seen.Contains(box) Then Return
-                                   seen.Add(box)
-                                   If TypeOf box Is PopupMessage Then popups.Add(CType(box, PopupMessage).Message)
-                                   If TypeOf box Is PopupErrorMessage Then popups.Add(CType(box, PopupErrorMessage).Message)
-                                   Dim all As List(Of Control) = descendants(box).ToList
-                                   For Each name As ComboBox In all.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       name.Text = dialogFile
-                                   Next
-                                   Dim reply As Button = If(all.OfType(Of ComboBox).Any, CType(box.AcceptButton, Button),
-                                       {"Yes", "OK", "Close"}.Select(Function(t) all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = t)).FirstOrDefault(Function(b) b IsNot Nothing))
-                                   If reply IsNot Nothing Then reply.PerformClick()
-                               End Sub
+            Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
+            If box Is Nothing OrElse seen.Contains(box) Then Return
+            seen.Add(box)
+            If TypeOf box Is PopupMessage Then popups.Add(CType(box, PopupMessage).Message)
+            If TypeOf box Is PopupErrorMessage Then popups.Add(CType(box, PopupErrorMessage).Message)
+            Dim all As List(Of Control) = descendants(box).ToList
+            For Each name As ComboBox In all.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                name.Text = dialogFile
+            Next
+            Dim reply As Button = If(all.OfType(Of ComboBox).Any, CType(box.AcceptButton, Button),
+                {"Yes", "OK", "Close"}.Select(Function(t) all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = t)).FirstOrDefault(Function(b) b IsNot Nothing))
+            If reply IsNot Nothing Then reply.PerformClick()
+        End Sub
         onUi(Sub()
                  notifier.connect(False)
                  GuiFactory.getInstance.Show()
