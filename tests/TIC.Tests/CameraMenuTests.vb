@@ -11,12 +11,14 @@ Imports Utilities.Time
 <Collection("UI")>
 Public Class CameraMenuTests
 
+    Private ReadOnly ui As UiThread
     Private ReadOnly notifier As Notify
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-camera-" & Guid.NewGuid.ToString("N"))
     Private Shared ReadOnly strings As New ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
 
     ''' <summary>Connects as the program does at start, with the camera's customer display defaults.</summary>
     Public Sub New(ByVal ui As UiThread)
+        Me.ui = ui
         notifier = ui.Notifier
         Directory.CreateDirectory(folder)
         Camera.Plug()
@@ -30,32 +32,6 @@ Public Class CameraMenuTests
 
     Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
         Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Function descendants(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(descendants(k)))
-    End Function
-
-    ''' <summary>
-    ''' From a UI timer, answers the next modal boxes in turn: a file dialog with its file, a message
-    ''' box (Nothing) with its default button. Gives the boxes' captions.
-    ''' </summary>
-    Private Shared Function answer(ByVal ParamArray files As String()) As List(Of String)
-        Dim captions As New List(Of String), answered As New List(Of Form)
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso Not answered.Contains(f))
-                                   If box Is Nothing Then Return
-                                   answered.Add(box)
-                                   captions.Add(box.Text)
-                                   If answered.Count = files.Length Then timer.Stop()
-                                   For Each name As ComboBox In descendants(box).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       name.Text = files(answered.Count - 1)
-                                   Next
-                                   CType(box.AcceptButton, Button).PerformClick()
-                               End Sub
-        timer.Start()
-        Return captions
     End Function
 
     <Fact>
@@ -131,7 +107,7 @@ Public Class CameraMenuTests
                      For row As Integer = 0 To 22
                          rows(CStr(grid.Item(row, 0))) = CStr(grid.Item(row, 1))
                      Next
-                     answer(file)
+                     ui.answer(file)
                      report.Menu.MenuItems(0).MenuItems(0).PerformClick()
                  End Using
              End Sub)
@@ -233,7 +209,7 @@ Public Class CameraMenuTests
         onUi(Sub()
                  Dim form As New frmCameraSplash
                  form.Show()
-                 answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
+                 ui.answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
                  form.Menu.MenuItems(0).MenuItems(0).PerformClick()
                  form.Menu.MenuItems(1).MenuItems(0).PerformClick()
                  form.Close()
@@ -251,7 +227,7 @@ Public Class CameraMenuTests
         onUi(Sub()
                  Using form As New frmCameraSplash
                      form.Show()
-                     Dim captions As List(Of String) = answer(file, Nothing)
+                     Dim captions As List(Of String) = ui.answer(file, Nothing)
                      form.Menu.MenuItems(0).MenuItems(0).PerformClick()
                      Assert.Equal(strings.GetString("ImageFormatErrorTitle"), captions(1))
                      Assert.Null(found(Of PictureBox)(form, "splashBox").Image)

@@ -9,11 +9,13 @@ Imports UsbRegistration
 <Collection("UI")>
 Public Class FactoryTests
 
+    Private ReadOnly ui As UiThread
     Private ReadOnly notifier As Notify
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-factory-" & Guid.NewGuid.ToString("N"))
 
     ''' <summary>Connects as the program does at start.</summary>
     Public Sub New(ByVal ui As UiThread)
+        Me.ui = ui
         notifier = ui.Notifier
         Directory.CreateDirectory(folder)
         Camera.Plug()
@@ -47,44 +49,6 @@ Public Class FactoryTests
         SaveSettingsPending.State = False
         onUi(Sub() form.Dispose())
     End Sub
-
-    ''' <summary>
-    ''' From a timer on the UI thread (Mono ticks a timer on the thread that starts it), answers the
-    ''' next modal boxes in turn with their default button, a file dialog with the file given. Gives
-    ''' the boxes' captions. Boxes still open after 20 seconds are closed, so that a box not answered
-    ''' fails the test rather than blocking the run.
-    ''' </summary>
-    Private Function answer(ByVal ParamArray files As String()) As List(Of String)
-        Dim captions As New List(Of String), waited As Stopwatch = Stopwatch.StartNew()
-        Dim timer As Windows.Forms.Timer = Nothing
-        Dim before As New List(Of Form)
-        onUi(Sub()
-                 timer = New Windows.Forms.Timer With {.Interval = 50}
-                 before.AddRange(Application.OpenForms.Cast(Of Form))
-             End Sub)
-        AddHandler timer.Tick, Sub()
-                                   If waited.ElapsedMilliseconds > 20000 Then
-                                       timer.Stop()
-                                       For Each open As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
-                                           open.Close()
-                                       Next
-                                   End If
-                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions AndAlso Not before.Contains(f))
-                                   If box Is Nothing Then Return
-                                   box.Tag = captions
-                                   captions.Add(box.Text)
-                                   If captions.Count = files.Length Then timer.Stop()
-                                   Dim combo As ComboBox = allOf(Of ComboBox)(box).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   If combo IsNot Nothing Then combo.Text = files(captions.Count - 1)
-                                   CType(box.AcceptButton, Button).PerformClick()
-                               End Sub
-        onUi(Sub() timer.Start())
-        Return captions
-    End Function
-
-    Private Shared Function allOf(Of T As Control)(ByVal c As Control) As IEnumerable(Of T)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) allOf(Of T)(k).Concat(If(TypeOf k Is T, {CType(k, T)}, {})))
-    End Function
 
     <Fact>
     Public Sub DspTabAppliesWhatTheCameraThenHolds()
@@ -206,7 +170,7 @@ Public Class FactoryTests
         Notify.TicCmdObj.setCameraMode(2)
         Dim form As frmEngineering = engineering("tabCalibration")
         onUi(Sub() found(Of NumericUpDown)(form, "numCalibColdTemp").Value = 55)
-        Dim boxes As List(Of String) = answer("", "", "", "")
+        Dim boxes As List(Of String) = ui.answer("", "", "", "")
         click(form, "btnFactoryCal")
         Assert.Equal({"Factory Calibration", "Factory Calibration - Mode 2", "Factory Calibration - Mode 2", "Factory Calibration"}, boxes)
         Dim temps As New TemperatureParameters
@@ -222,10 +186,10 @@ Public Class FactoryTests
         Dim file As String = Path.Combine(folder, "settings.xml")
         Dim saved As New DSPParameters
         saved.refresh()
-        answer(file, "")
+        ui.answer(file, "")
         onUi(Sub() form.Menu.MenuItems(0).MenuItems(2).PerformClick())
         Notify.TicCmdObj.setSpatialFilter(True, saved.Spatial_filter_mode_setting Mod 4 + 1)
-        answer(file, "")
+        ui.answer(file, "")
         onUi(Sub() form.Menu.MenuItems(0).MenuItems(0).PerformClick())
         Assert.Equal(saved.Spatial_filter_mode_setting, CInt(found(Of NumericUpDown)(form, "numSpatialFilterMode").Value))
         Assert.Equal(saved.Mode2_return_threshold, CInt(found(Of NumericUpDown)(form, "numMode2_Return_Threshold").Value))
@@ -261,7 +225,7 @@ Public Class FactoryTests
         Dim form As frmEngineering = engineering("tabCalibration")
         click(form, "btnUpdateDynCalRate")
         Assert.True(SaveSettingsPending.State)
-        Dim boxes As List(Of String) = answer("")
+        Dim boxes As List(Of String) = ui.answer("")
         onUi(Sub() form.Close())
         Assert.Single(boxes)
         Assert.False(SaveSettingsPending.State)

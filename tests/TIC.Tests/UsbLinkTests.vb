@@ -47,6 +47,44 @@ Public Class UiThread
     End Sub
 
     ''' <summary>
+    ''' From a timer on the UI thread (Mono ticks a timer on the thread that starts it), answers the
+    ''' next modal boxes in turn with their default button, a file dialog with the file given. Gives
+    ''' the boxes' captions. Boxes still open after 20 seconds are closed, so that a box not answered
+    ''' fails the test rather than blocking the run.
+    ''' </summary>
+    Public Function answer(ByVal ParamArray files As String()) As List(Of String)
+        Dim captions As New List(Of String), waited As Stopwatch = Stopwatch.StartNew()
+        Dim timer As Windows.Forms.Timer = Nothing
+        Dim before As New List(Of Form)
+        Notifier.Invoke(New MethodInvoker(Sub()
+                                              timer = New Windows.Forms.Timer With {.Interval = 50}
+                                              before.AddRange(Application.OpenForms.Cast(Of Form))
+                                          End Sub))
+        AddHandler timer.Tick, Sub()
+                                   If waited.ElapsedMilliseconds > 20000 Then
+                                       timer.Stop()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                                           open.Close()
+                                       Next
+                                   End If
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.Tag IsNot captions AndAlso Not before.Contains(f))
+                                   If box Is Nothing Then Return
+                                   box.Tag = captions
+                                   captions.Add(box.Text)
+                                   If captions.Count = files.Length Then timer.Stop()
+                                   Dim combo As ComboBox = allOf(Of ComboBox)(box).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If combo IsNot Nothing Then combo.Text = files(captions.Count - 1)
+                                   CType(box.AcceptButton, Button).PerformClick()
+                               End Sub
+        Notifier.Invoke(New MethodInvoker(Sub() timer.Start()))
+        Return captions
+    End Function
+
+    Private Shared Function allOf(Of T As Control)(ByVal c As Control) As IEnumerable(Of T)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) allOf(Of T)(k).Concat(If(TypeOf k Is T, {CType(k, T)}, {})))
+    End Function
+
+    ''' <summary>
     ''' Posts to the UI thread through the notifier, so BackgroundWorker ends there; Mono's own
     ''' WinForms context posts to whichever thread used WinForms first.
     ''' </summary>
