@@ -41,8 +41,8 @@ Partial Public Class ColourPalette
 
 #Region "Red Marker"
     ''' <summary>
-    ''' Sixty-four private rows, ROW0 to ROW63, are declared for the red marker but stay Nothing: the
-    ''' shared constructor builds the rows of LUT_HEAMARKER_RED directly.
+    ''' Sixty-four private rows, ROW0 to ROW63, are kept for the red marker; code outside this class
+    ''' can reach red marker data only through LUT_HEAMARKER_RED.
     ''' </summary>
     Private Shared LUT_HEAMARKER_RED_ROW0() As Integer
 
@@ -184,8 +184,8 @@ Partial Public Class ColourPalette
     'Second Marker Colour Set
 #Region "SoftRed Marker"
     ''' <summary>
-    ''' Same 64-row split as the red marker, ROW0 to ROW63, and likewise left Nothing; outside code
-    ''' reads the soft red marker through LUT_HEATMARKER_SOFTRED.
+    ''' Same 64-row split as the red marker, ROW0 to ROW63, and likewise private, so outside code
+    ''' reads it only through LUT_HEATMARKER_SOFTRED.
     ''' </summary>
     Private Shared LUT_HEAMARKER_SOFTRED_ROW0() As Integer
 
@@ -328,9 +328,10 @@ Partial Public Class ColourPalette
 #Region "Filling the tables"
 
     ''' <summary>
-    ''' Runs once, before ColourPalette is first used. Each 768 table holds blue, green, red (0-255)
-    ''' for palette entries 0, coldest, to 255, hottest. Each marker row, picked by temperature
-    ''' 0-63, holds blue, green, red (0-63) for brightness levels 0-63; rows 32-63 are marked red.
+    ''' Fills the tables once, before ColourPalette is first used: each 768 table by spreading its
+    ''' key colours over entries 0, coldest, to 255, hottest (fillRamp), the heat finders and half
+    ''' colour from the greyscale ones; each of the 64 marker rows, picked by temperature, with 64
+    ''' brightness levels (0-63), grey below row 32 and red, deeper as the row gets hotter, above.
     ''' </summary>
     Shared Sub New()
         Dim t As Integer

@@ -47,11 +47,7 @@ Public Class Parameters
         BYTE_16 = 16
     End Enum
 
-    ''' <summary>
-    ''' The parameter tables that TemperatureParameters reads, by the entries each class uses:
-    ''' entries 2, 3 and bit 2 of 10 are free in table 0; 1, 2, 8 and 9 in table 1; 7 in table 2
-    ''' after the IP address; 7 and 8 in table 6, which DSPParameters and ModeParameters skip.
-    ''' </summary>
+    ''' <summary>The camera's parameter tables that TemperatureParameters reads.</summary>
     Protected Enum TABLE_ID
         TEMPARATURE = PAGE_ZER0
         TEMPERATURE_CONTROL = PAGE_ONE

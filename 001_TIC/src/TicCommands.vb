@@ -854,7 +854,7 @@ Public Class TicCommands
         writePayload.Add(&H2C)
         writePayload.Add(&H0)
         writePayload.Add(&H0)
-        writePayload.Add(writePayload.Add(&H1))
+        writePayload.Add(&H1)
 
         Log.writeHeader("showVideoOnCam")
 

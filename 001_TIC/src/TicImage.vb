@@ -134,8 +134,8 @@ Public Class TicImage
     Public Sub clear()
 
         m_image.Dispose()
-        m_pictureData.Clear()
-        m_rawHeader.Clear()
+        m_pictureData.Remove(m_pictureData)
+        m_rawHeader.Remove(m_rawHeader)
 
     End Sub
 

@@ -23,6 +23,7 @@ Public Class UsbIOWrapper
     Private messageId As Integer
     Private received As New ArrayList
     Private receivedPos, receivedCount As Integer
+    Private progressCount As Integer
 
     Public Sub New(ByVal usbConn As UsbConnection)
         Me.usbConn = usbConn
@@ -134,9 +135,16 @@ Public Class UsbIOWrapper
 
     Private Sub addProgress(ByVal count As Integer)
         Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar()
-        Dim add As MethodInvoker = Sub() bar.Value = Math.Min(bar.Maximum, bar.Value + count)
 
-        If bar.InvokeRequired Then bar.Invoke(add) Else add()
+        progressCount = count
+        If bar.InvokeRequired Then bar.Invoke(New MethodInvoker(AddressOf addProgressOnBar)) Else addProgressOnBar()
+    End Sub
+
+    ''' <summary>Adds progressCount to the status bar's progress bar, on the thread that owns it.</summary>
+    Private Sub addProgressOnBar()
+        Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar()
+
+        bar.Value = Math.Min(bar.Maximum, bar.Value + progressCount)
     End Sub
 
     ''' <summary>Writes list to the link as it is, and to the log while it is enabled; bytesWritten gives how many bytes went.</summary>

@@ -402,23 +402,23 @@ Partial Public Class frmEngineering
 
             txtBuildStatus.Clear()
             ' After Clear, each SelectedText assignment appends at the caret, so the lines appear
-            ' in this order, separated by vbCr.
+            ' in this order, separated by vbCrLf.
             txtBuildStatus.SelectedText = "Current Camera Mode :" & vbTab
-            txtBuildStatus.SelectedText = bs.currentMode.ToString() & vbCr
+            txtBuildStatus.SelectedText = bs.currentMode.ToString() & vbCrLf
 
             txtBuildStatus.SelectedText = "Micro Code Version:" & vbTab
             ' Shown as major.minor, for example 2 and 5 give "2.5".
-            txtBuildStatus.SelectedText = bs.microCodeMajorVersion.ToString() & "." & bs.microCodeMinorVersion & vbCr
+            txtBuildStatus.SelectedText = bs.microCodeMajorVersion.ToString() & "." & bs.microCodeMinorVersion & vbCrLf
 
             txtBuildStatus.SelectedText = "Micro Checksum:" & vbTab & vbTab
             ' Checksums are shown as upper-case hex, for example 43981 becomes "ABCD".
-            txtBuildStatus.SelectedText = bs.microChecksum.ToString("x").ToUpper & vbCr
+            txtBuildStatus.SelectedText = bs.microChecksum.ToString("x").ToUpper & vbCrLf
 
             txtBuildStatus.SelectedText = "DSP Code Version:" & vbTab
-            txtBuildStatus.SelectedText = bs.DSPCodeMajorVersion.ToString() & "." & bs.DSPCodeMinorVersion & vbCr
+            txtBuildStatus.SelectedText = bs.DSPCodeMajorVersion.ToString() & "." & bs.DSPCodeMinorVersion & vbCrLf
 
             txtBuildStatus.SelectedText = "DSP Checksum:" & vbTab & vbTab
-            txtBuildStatus.SelectedText = bs.DSPChecksum.ToString("x").ToUpper & vbCr
+            txtBuildStatus.SelectedText = bs.DSPChecksum.ToString("x").ToUpper & vbCrLf
 
             txtBuildStatus.SelectedText = "FPGA Code Version:" & vbTab
             txtBuildStatus.SelectedText = bs.FPGACodeVersion.ToString

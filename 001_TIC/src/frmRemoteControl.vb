@@ -221,11 +221,10 @@ Public Class frmRemoteControl
     End Sub
     Private Sub panelStreamVideo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles panelVideo.Click
         Dim stm As New DSPParameters
-        ' The refresh runs even when no camera is connected. The toggle below relies on the
-        ' refreshed streaming flag.
-        stm.refresh()
         If ConnectionState.CurrentState = ConnectionState.State.connected Then
             Try
+                ' The toggle below relies on the refreshed streaming flag.
+                stm.refresh()
                 ' Only the video button is disabled while streaming is switched; capture and zoom
                 ' stay usable.
                 panelVideo.Enabled = False

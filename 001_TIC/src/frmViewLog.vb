@@ -25,10 +25,10 @@ Public Class frmViewLog
     Public Sub showLog()
         txtLog.Font = New Font("Courier New", 12.0F, FontStyle.Regular)
         Try
-            ' Only a missing file is handled here. Any other error from LoadFile reaches the
-            ' caller.
+            ' A missing file is handled here (Mono raises IOException for it, FileNotFoundException
+            ' is one). Any other error from LoadFile reaches the caller.
             txtLog.LoadFile(gui.WorkingDir & "\" & LOG_FILE, RichTextBoxStreamType.PlainText)
-        Catch ex As System.IO.FileNotFoundException
+        Catch ex As System.IO.IOException
             'if log file can't be found create one and open it.
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             ' createLog runs before the second LoadFile, which re-reads the same path.

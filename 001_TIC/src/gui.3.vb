@@ -69,7 +69,7 @@ Partial Public Class gui
         Try
             Cursor.Current = Cursors.WaitCursor
             result = Notify.TicCmdObj.getImageInfo
-            ' getImageInfo returns the stored picture count at index 0 and the free capacity
+            ' getImageInfo returns the stored picture count at index 0 and the image capacity
             ' at index 1.
             Dim num As Integer = result(0)
             Dim numFree As Integer = result(1)

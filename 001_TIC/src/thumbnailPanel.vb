@@ -113,7 +113,7 @@ Partial Public Class ThumbnailPanel
 
 #Region " full download "
 
-    Private Sub fullDownload()
+    Private Sub fullDownload(ByVal e As DoWorkEventArgs)
         'retry counter; count an exception inside the download code as a retry
         Dim retry As Integer = 0
 
@@ -137,6 +137,7 @@ Partial Public Class ThumbnailPanel
 
                 'If Cancel Async pending quit thread and end routine
                 If multiImageWorker.CancellationPending Then
+                    e.Cancel = True
                     Exit For
                 End If
 
@@ -193,7 +194,7 @@ Partial Public Class ThumbnailPanel
 
     Private Sub onMultiDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) _
       Handles multiImageWorker.DoWork
-        fullDownload()
+        fullDownload(e)
     End Sub
 
     Private Sub onSingleRunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) _

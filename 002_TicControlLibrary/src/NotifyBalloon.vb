@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Puts balloon text on an existing NotifyIcon through its ShowBalloonTip. It can also
@@ -6,7 +7,27 @@ Imports System.ComponentModel
 ''' </summary>
 Public Class NotifyBalloon
 
+    <DllImport("shell32", CharSet:=CharSet.Auto, SetLastError:=True)>
+    Private Shared Function Shell_NotifyIconA(ByVal dwMessage As Integer, ByRef pnid As NOTIFYICONDATA) As Integer
+    End Function
+
     Public Const WM_USER As Long = &H400
+
+    '// Values for dwMessage
+    Private Const NIM_ADD As Integer = &H0
+    Private Const NIM_MODIFY As Integer = &H1
+    Private Const NIM_DELETE As Integer = &H2
+    Private Const NIM_SETVERSION As Integer = &H4
+
+    '// Values for uFlags
+    Private Const NIF_MESSAGE As Integer = &H1
+    Private Const NIF_ICON As Integer = &H2
+    Private Const NIF_TIP As Integer = &H4
+    Private Const NIF_STATE As Integer = &H8
+    Private Const NIF_INFO As Integer = &H10
+
+    '// Values for uVersion
+    Private Const NOTIFYICON_VERSION As Integer = &H5
 
     Public Enum BalloonMessageTypes
         None = &H0
@@ -14,11 +35,47 @@ Public Class NotifyBalloon
         [Error] = &H3
     End Enum
 
+    Private Const NIIF_ERROR As Integer = &H3
+    Private Const NIIF_INFO As Integer = &H1
+    Private Const NIIF_NONE As Integer = &H0
+
+    '// Values for dwmessage
+    Private Const NIM_SETFOCUS As Integer = &H3
+
     '// Flag values for lParam
     Private Const NIN_BALLOONSHOW As Long = WM_USER + &H2
     Private Const NIN_BALLOONHIDE As Long = WM_USER + &H3
     Private Const NIN_BALLOONTIMEOUT As Long = WM_USER + &H4
     Private Const NIN_BALLOONUSERCLICK As Long = WM_USER + &H5
+
+    ''' <summary>
+    ''' Field order and the fixed string sizes of 128, 256 and 64 must match the shell's
+    ''' structure layout. cbSize is taken from this layout.
+    ''' </summary>
+    Private Structure NOTIFYICONDATA
+        Public cbSize As Integer
+        Public hwnd As IntPtr
+        Public uID As Integer
+        Public uFlags As Integer
+        Public uCallbackMessage As IntPtr
+        Public hIcon As IntPtr
+
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=128)>
+        Public szTip As String
+
+        Public dwState As Integer
+        Public dwStateMask As Integer
+
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=256)>
+        Public szInfo As String
+
+        Public uTimeout As Integer
+
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=64)>
+        Public szInfoTitle As String
+
+        Public dwInfoFlags As Integer
+    End Structure
 
     ''' <summary>
     ''' BalloonMessageTypes values equal ToolTipIcon's, so the enum goes straight across. The

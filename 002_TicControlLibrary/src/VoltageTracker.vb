@@ -187,7 +187,8 @@ Public Class VoltageTracker
         Try
             ' TrackBar.Value throws ArgumentOutOfRangeException, a kind of ArgumentException,
             ' when the figure lies outside the slider range. The slider then keeps its old
-            ' position.
+            ' position. A typed value reaches MilliVolts here too, as KeyUp may not follow it.
+            If Convert.ToInt32(voltageSpinner.Value) <> voltageSpinner.MilliVolts Then voltageSpinner.MilliVolts = Convert.ToInt32(voltageSpinner.Value)
             TrackBar.Value = voltageSpinner.MilliVolts
         Catch ex As ArgumentException
             'nothing

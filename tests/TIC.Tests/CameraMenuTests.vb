@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Resources
 Imports System.Threading
+Imports TIC.Tests.UiThread
 Imports UsbRegistration
 Imports Utilities.Time
 
@@ -12,37 +13,27 @@ Imports Utilities.Time
 Public Class CameraMenuTests
 
     Private ReadOnly ui As UiThread
-    Private ReadOnly notifier As Notify
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-camera-" & Guid.NewGuid.ToString("N"))
     Private Shared ReadOnly strings As New ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
 
     ''' <summary>Connects as the program does at start, with the camera's customer display defaults.</summary>
     Public Sub New(ByVal ui As UiThread)
         Me.ui = ui
-        notifier = ui.Notifier
         Directory.CreateDirectory(folder)
         Camera.Plug()
-        onUi(Sub() notifier.connect(False))
+        ui.onUi(Sub() ui.Notifier.connect(False))
         Notify.TicCmdObj.restoreDisplayDefaults(True)
     End Sub
-
-    Private Sub onUi(ByVal work As MethodInvoker)
-        notifier.Invoke(work)
-    End Sub
-
-    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
 
     <Fact>
     Public Sub ClockSentIsTheClockRead()
         Notify.TicCmdObj.setRTC(New Rtc(0, 0, 0, 1, 2001, 1))
-        onUi(Sub()
-                 Using form As New frmSetDateTime
-                     form.Show()
-                     found(Of Button)(form, "writeCamera").PerformClick()
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using form As New frmSetDateTime
+                        form.Show()
+                        found(Of Button)(form, "writeCamera").PerformClick()
+                    End Using
+                End Sub)
         Dim clock As Rtc = Notify.TicCmdObj.getRTC()
         Dim read As New DateTime(clock.Years, clock.Months, clock.Days, clock.Hours, clock.Minutes, clock.Seconds)
         Assert.InRange((DateTime.Now - read).TotalSeconds, -1, 5)
@@ -50,32 +41,32 @@ Public Class CameraMenuTests
 
     <Fact>
     Public Sub DisplaySettingsSavedAreReadBack()
-        onUi(Sub()
-                 Using form As New frmCustomerSettings
-                     form.Show()
-                     found(Of RadioButton)(form, "optCelUnits").Checked = True
-                     found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = 3
-                     found(Of ComboBox)(form, "cmbTextColour").SelectedItem = "Black"
-                     found(Of CheckBox)(form, "chTempBarVisible").Checked = False
-                     found(Of CheckBox)(form, "chNetwork").Checked = True
-                     found(Of ComboBox)(form, "cmbIPaddress_byte3_LSB").SelectedIndex = 101
-                     found(Of Button)(form, "btnSaveSettings").PerformClick()
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using form As New frmCustomerSettings
+                        form.Show()
+                        found(Of RadioButton)(form, "optCelUnits").Checked = True
+                        found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = 3
+                        found(Of ComboBox)(form, "cmbTextColour").SelectedItem = "Black"
+                        found(Of CheckBox)(form, "chTempBarVisible").Checked = False
+                        found(Of CheckBox)(form, "chNetwork").Checked = True
+                        found(Of ComboBox)(form, "cmbIPaddress_byte3_LSB").SelectedIndex = 101
+                        found(Of Button)(form, "btnSaveSettings").PerformClick()
+                    End Using
+                End Sub)
         Dim saved As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(True)
         Assert.Equal(New Object() {3, DisplaySettings.TEMP_UNITS.CENTIGRADE, DisplaySettings.COLOUR.BLACK, False},
                      New Object() {saved.Brightness, saved.TempUnits, saved.TextColour, saved.TempBar})
         Dim network As New DSPParameters
         network.refresh()
         Assert.Equal(101, network.IP_address_byte3_LSB)
-        onUi(Sub()
-                 Using form As New frmCustomerSettings
-                     form.Show()
-                     Assert.Equal("Black", found(Of ComboBox)(form, "cmbTextColour").Text)
-                     Assert.Equal("3", found(Of ComboBox)(form, "cmbBrightness").Text)
-                     Assert.True(found(Of RadioButton)(form, "optCelUnits").Checked)
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using form As New frmCustomerSettings
+                        form.Show()
+                        Assert.Equal("Black", found(Of ComboBox)(form, "cmbTextColour").Text)
+                        Assert.Equal("3", found(Of ComboBox)(form, "cmbBrightness").Text)
+                        Assert.True(found(Of RadioButton)(form, "optCelUnits").Checked)
+                    End Using
+                End Sub)
     End Sub
 
     <Fact>
@@ -84,33 +75,33 @@ Public Class CameraMenuTests
         lowered.Brightness = 2
         Notify.TicCmdObj.setDisplaySettings(True, lowered.compile)
         ' Showing the main window runs its Load, which sets the working folder the ini file is read from.
-        onUi(Sub()
-                 GuiFactory.getInstance.Show()
-                 Using form As New frmCustomerSettings
-                     form.Show()
-                     Assert.Equal(2, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
-                     found(Of Button)(form, "btnRestoreDefaults").PerformClick()
-                     Assert.Equal(5, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
-                     Assert.Equal({192, 0, 2, 10}, {"cmbIPaddress_byte0_MSB", "cmbIPaddress_byte1", "cmbIPaddress_byte2", "cmbIPaddress_byte3_LSB"}.Select(Function(n) found(Of ComboBox)(form, n).SelectedIndex))
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    GuiFactory.getInstance.Show()
+                    Using form As New frmCustomerSettings
+                        form.Show()
+                        Assert.Equal(2, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
+                        found(Of Button)(form, "btnRestoreDefaults").PerformClick()
+                        Assert.Equal(5, found(Of ComboBox)(form, "cmbBrightness").SelectedIndex)
+                        Assert.Equal({192, 0, 2, 10}, {"cmbIPaddress_byte0_MSB", "cmbIPaddress_byte1", "cmbIPaddress_byte2", "cmbIPaddress_byte3_LSB"}.Select(Function(n) found(Of ComboBox)(form, n).SelectedIndex))
+                    End Using
+                End Sub)
     End Sub
 
     <Fact>
     Public Sub StatusReportRowsAndItsCsvHoldTheCamerasValues()
         Dim file As String = Path.Combine(folder, "report.csv")
         Dim rows As New Dictionary(Of String, String)
-        onUi(Sub()
-                 Using report As New frmStatusReport
-                     report.Show()
-                     Dim grid As DataGrid = found(Of DataGrid)(report, "grdStatusInfo")
-                     For row As Integer = 0 To 22
-                         rows(CStr(grid.Item(row, 0))) = CStr(grid.Item(row, 1))
-                     Next
-                     ui.answer(file)
-                     report.Menu.MenuItems(0).MenuItems(0).PerformClick()
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using report As New frmStatusReport
+                        report.Show()
+                        Dim grid As DataGrid = found(Of DataGrid)(report, "grdStatusInfo")
+                        For row As Integer = 0 To 22
+                            rows(CStr(grid.Item(row, 0))) = CStr(grid.Item(row, 1))
+                        Next
+                        ui.answer(file)
+                        report.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                    End Using
+                End Sub)
         ' The stand-in's DSP version, highest humidity and internal temperature (41 °C, in the default Fahrenheit).
         Dim expected As New Dictionary(Of String, String) From {
             {"DSP code version", "2.05"}, {"Highest humidity", "55%"}, {"Highest internal temperature", "106°F"},
@@ -123,30 +114,25 @@ Public Class CameraMenuTests
         Assert.Contains("Text Colour,White", csv)
     End Sub
 
-    ''' <summary>Raises a control's event as the mouse does (OnClick, OnDragDrop).</summary>
-    Private Shared Sub raise(ByVal c As Control, ByVal handler As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     <Fact>
     Public Sub RemoteControlCapturesZoomsStreamsAndShowsADroppedImage()
         Dim gui As gui = GuiFactory.getInstance
         Dim count As Integer = Notify.TicCmdObj.getnumPics()
-        notifier.BeginInvoke(New MethodInvoker(Sub() gui.Menu.MenuItems(0).MenuItems(4).PerformClick()))
+        ui.Notifier.BeginInvoke(New MethodInvoker(Sub() gui.Menu.MenuItems(0).MenuItems(4).PerformClick()))
         Dim remote As frmRemoteControl = Nothing
         Dim picture As PictureBox = Nothing
         ' Mono posts a download's completion through one control, made on the first thread that made
         ' a control: this one if a test outside the "UI" collection ran first. So this thread pumps too.
         Dim shown = Function(check As Func(Of Boolean)) SpinWait.SpinUntil(Function()
                                                                                Application.DoEvents()
-                                                                               Return CBool(notifier.Invoke(check))
+                                                                               Return CBool(ui.Notifier.Invoke(check))
                                                                            End Function, 20000)
         Assert.True(shown(Function()
                               remote = gui.getRemoteControl
                               Return remote IsNot Nothing AndAlso remote.Visible
                           End Function))
         picture = found(Of PictureBox)(remote, "picBox")
-        onUi(Sub() raise(found(Of Panel)(remote, "panelCaptureImage"), "OnClick", EventArgs.Empty))
+        ui.onUi(Sub() raise(found(Of Panel)(remote, "panelCaptureImage"), "OnClick", EventArgs.Empty))
         Assert.True(shown(Function() picture.Image IsNot Nothing))
         Assert.Equal(count + 1, Notify.TicCmdObj.getnumPics())
 
@@ -158,7 +144,7 @@ Public Class CameraMenuTests
         Dim zoomed As Boolean = Notify.TicCmdObj.getDisplaySettings(True).ZoomX2, streamed As Boolean = streaming()
         Dim states As New List(Of Boolean)
         For Each button As String In {"panelZoom", "panelZoom", "panelVideo", "panelVideo"}
-            onUi(Sub() raise(found(Of Panel)(remote, button), "OnClick", EventArgs.Empty))
+            ui.onUi(Sub() raise(found(Of Panel)(remote, button), "OnClick", EventArgs.Empty))
             states.Add(If(button = "panelZoom", Notify.TicCmdObj.getDisplaySettings(True).ZoomX2, streaming()))
         Next
         Assert.Equal({Not zoomed, zoomed, Not streamed, streamed}, states)
@@ -166,13 +152,31 @@ Public Class CameraMenuTests
         Dim file As String = Path.Combine(folder, "dropped.tic")
         Notify.TicCmdObj.getPicture(1).save(file)
         Dim captured As Image = picture.Image
-        onUi(Sub()
-                 raise(picture, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-                 remote.Close()
-             End Sub)
+        ui.onUi(Sub()
+                    raise(picture, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                    remote.Close()
+                End Sub)
         Dim dropped As Bitmap = New TicImage(file).ImageforDisplay
         Assert.NotSame(captured, picture.Image)
         Assert.Equal(dropped.GetPixel(80, 60), CType(picture.Image, Bitmap).GetPixel(80, 60))
+    End Sub
+
+    <Fact>
+    Public Sub RemoteControlVideoWhileUnpluggedSaysTheCameraIsNotConnected()
+        Camera.Unplug()
+        waitFor(ConnectionState.State.disconnected)
+        Try
+            ui.onUi(Sub()
+                        Using remote As New frmRemoteControl
+                            remote.Show()
+                            raise(found(Of Panel)(remote, "panelVideo"), "OnClick", EventArgs.Empty)
+                        End Using
+                    End Sub)
+            Assert.Contains(strings.GetString("MsgBoxDeviceNotConnected"), ui.Popups)
+        Finally
+            Camera.Plug()
+            waitFor(ConnectionState.State.connected)
+        End Try
     End Sub
 
     <Fact>
@@ -206,14 +210,14 @@ Public Class CameraMenuTests
         Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar
         Notify.TicCmdObj.eraseDSPSplash(True)
         Assert.False(Notify.TicCmdObj.splashSaved(True))
-        onUi(Sub()
-                 Dim form As New frmCameraSplash
-                 form.Show()
-                 ui.answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
-                 form.Menu.MenuItems(0).MenuItems(0).PerformClick()
-                 form.Menu.MenuItems(1).MenuItems(0).PerformClick()
-                 form.Close()
-             End Sub)
+        ui.onUi(Sub()
+                    Dim form As New frmCameraSplash
+                    form.Show()
+                    ui.answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
+                    form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                    form.Menu.MenuItems(1).MenuItems(0).PerformClick()
+                    form.Close()
+                End Sub)
         Assert.Equal(38424, bar.Value)
         Assert.True(Notify.TicCmdObj.splashSaved(True))
     End Sub
@@ -224,16 +228,16 @@ Public Class CameraMenuTests
         Using small As New Bitmap(100, 80)
             small.Save(file, Imaging.ImageFormat.Bmp)
         End Using
-        onUi(Sub()
-                 Using form As New frmCameraSplash
-                     form.Show()
-                     Dim captions As List(Of String) = ui.answer(file, Nothing)
-                     form.Menu.MenuItems(0).MenuItems(0).PerformClick()
-                     Assert.Equal(strings.GetString("ImageFormatErrorTitle"), captions(1))
-                     Assert.Null(found(Of PictureBox)(form, "splashBox").Image)
-                     Assert.False(form.Menu.MenuItems(1).MenuItems(0).Enabled)
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using form As New frmCameraSplash
+                        form.Show()
+                        Dim captions As List(Of String) = ui.answer(file, Nothing)
+                        form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                        Assert.Equal(strings.GetString("ImageFormatErrorTitle"), captions(1))
+                        Assert.Null(found(Of PictureBox)(form, "splashBox").Image)
+                        Assert.False(form.Menu.MenuItems(1).MenuItems(0).Enabled)
+                    End Using
+                End Sub)
     End Sub
 
 End Class

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports TIC.Tests.UiThread
 Imports UsbRegistration
 
 ''' <summary>
@@ -10,44 +11,34 @@ Imports UsbRegistration
 Public Class FactoryTests
 
     Private ReadOnly ui As UiThread
-    Private ReadOnly notifier As Notify
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "tic-factory-" & Guid.NewGuid.ToString("N"))
 
     ''' <summary>Connects as the program does at start.</summary>
     Public Sub New(ByVal ui As UiThread)
         Me.ui = ui
-        notifier = ui.Notifier
         Directory.CreateDirectory(folder)
         Camera.Plug()
-        onUi(Sub() notifier.connect(False))
+        ui.onUi(Sub() ui.Notifier.connect(False))
     End Sub
-
-    Private Sub onUi(ByVal work As MethodInvoker)
-        notifier.Invoke(work)
-    End Sub
-
-    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
 
     ''' <summary>Shows Engineering as Factory > Engineering does, but without blocking, on one tab.</summary>
     Private Function engineering(ByVal tab As String) As frmEngineering
         Dim form As frmEngineering = Nothing
-        onUi(Sub()
-                 form = New frmEngineering
-                 form.Show()
-                 found(Of TabControl)(form, "engineeringTab").SelectedTab = found(Of TabPage)(form, tab)
-             End Sub)
+        ui.onUi(Sub()
+                    form = New frmEngineering
+                    form.Show()
+                    found(Of TabControl)(form, "engineeringTab").SelectedTab = found(Of TabPage)(form, tab)
+                End Sub)
         Return form
     End Function
 
     Private Sub click(ByVal form As Control, ByVal button As String)
-        onUi(Sub() found(Of Button)(form, button).PerformClick())
+        ui.onUi(Sub() found(Of Button)(form, button).PerformClick())
     End Sub
 
     Private Sub close(ByVal form As Form)
         SaveSettingsPending.State = False
-        onUi(Sub() form.Dispose())
+        ui.onUi(Sub() form.Dispose())
     End Sub
 
     <Fact>
@@ -55,10 +46,10 @@ Public Class FactoryTests
         Dim form As frmEngineering = engineering("tabDSP")
         Dim before As New DSPParameters
         before.refresh()
-        onUi(Sub()
-                 found(Of NumericUpDown)(form, "numSpatialFilterMode").Value = before.Spatial_filter_mode_setting Mod 4 + 1
-                 found(Of NumericUpDown)(form, "numMode1_Upper_Threshold").Value = before.Mode1_upper_threshold + 7
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of NumericUpDown)(form, "numSpatialFilterMode").Value = before.Spatial_filter_mode_setting Mod 4 + 1
+                    found(Of NumericUpDown)(form, "numMode1_Upper_Threshold").Value = before.Mode1_upper_threshold + 7
+                End Sub)
         click(form, "btnDspWrite")
         Dim after As New DSPParameters
         after.refresh()
@@ -71,7 +62,7 @@ Public Class FactoryTests
     Public Sub DisplayTabCopiesTheFactoryViewToTheCustomerStore()
         Dim form As frmEngineering = engineering("tabDisplaySettings")
         Dim factory As Integer = Notify.TicCmdObj.getDisplaySettings(False).Brightness
-        onUi(Sub() found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = (factory + 3) Mod 8)
+        ui.onUi(Sub() found(Of ComboBox)(form, "cmbBrightness").SelectedIndex = (factory + 3) Mod 8)
         click(form, "btnCopyDisplaySettings")
         Assert.Equal((factory + 3) Mod 8, Notify.TicCmdObj.getDisplaySettings(True).Brightness)
         Assert.Equal(factory, Notify.TicCmdObj.getDisplaySettings(False).Brightness)
@@ -83,7 +74,7 @@ Public Class FactoryTests
         Dim form As frmEngineering = engineering("tabNetwork")
         Dim before As New DSPParameters
         before.refresh()
-        onUi(Sub() found(Of NumericUpDown)(form, "numIPaddress_byte3_LSB").Value = (before.IP_address_byte3_LSB + 1) Mod 256)
+        ui.onUi(Sub() found(Of NumericUpDown)(form, "numIPaddress_byte3_LSB").Value = (before.IP_address_byte3_LSB + 1) Mod 256)
         click(form, "btnNetworkApply")
         Dim after As New DSPParameters
         after.refresh()
@@ -96,10 +87,10 @@ Public Class FactoryTests
     <Fact>
     Public Sub TemperatureTabAppliesWhatTheCameraThenHolds()
         Dim form As frmEngineering = engineering("tabTemp")
-        onUi(Sub()
-                 found(Of NumericUpDown)(form, "numPeltier_too_hot_temp").Value = 45
-                 found(Of NumericUpDown)(form, "numHumidityWarningThreshold").Value = 61
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of NumericUpDown)(form, "numPeltier_too_hot_temp").Value = 45
+                    found(Of NumericUpDown)(form, "numHumidityWarningThreshold").Value = 61
+                End Sub)
         click(form, "btnApplyTempSettings")
         Dim held As New TemperatureParameters
         held.refresh()
@@ -112,19 +103,19 @@ Public Class FactoryTests
         Dim form As frmEngineering = engineering("tabTimeDate")
         Dim hour As Integer = (DateTime.Now.Hour + 5) Mod 24
         Threading.Thread.Sleep(300)
-        onUi(Sub()
-                 found(Of CheckBox)(form, "chUpdate").Checked = False
-                 found(Of NumericUpDown)(form, "numHours").Value = hour
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of CheckBox)(form, "chUpdate").Checked = False
+                    found(Of NumericUpDown)(form, "numHours").Value = hour
+                End Sub)
         click(form, "btnSendDateTime")
         Assert.Equal(hour, Notify.TicCmdObj.getRTC().Hours)
-        onUi(Sub()
-                 found(Of NumericUpDown)(form, "numHours").Value = (hour + 1) Mod 24
-                 found(Of RadioButton)(form, "optCamera").Checked = True
-                 found(Of CheckBox)(form, "chUpdate").Checked = True
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of NumericUpDown)(form, "numHours").Value = (hour + 1) Mod 24
+                    found(Of RadioButton)(form, "optCamera").Checked = True
+                    found(Of CheckBox)(form, "chUpdate").Checked = True
+                End Sub)
         Threading.Thread.Sleep(300)
-        onUi(Sub() Application.DoEvents())
+        ui.onUi(Sub() Application.DoEvents())
         Assert.Equal(hour, CInt(found(Of NumericUpDown)(form, "numHours").Value))
         close(form)
     End Sub
@@ -133,19 +124,20 @@ Public Class FactoryTests
     Public Sub ModesTabAppliesIntegrationAndBiasOfEveryMode()
         Notify.TicCmdObj.setAutoSensitivity(False, True, True)
         Dim form As frmEngineering = engineering("tabMode")
-        Dim before As New ModeParameters, fid As Integer
+        Dim before As New ModeParameters
         before.refresh()
-        onUi(Sub()
-                 found(Of RadioButton)(form, If(before.Long_integration_mode_1, "rdShort_int_mode_1", "rdLong_int_mode_1")).Checked = True
-                 Dim fid3 As TicControlLibrary.VoltageTracker = found(Of TicControlLibrary.VoltageTracker)(form, "FidMode3")
-                 fid3.VoltsValue += 5
-                 fid = fid3.Counts
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of RadioButton)(form, If(before.Long_integration_mode_1, "rdShort_int_mode_1", "rdLong_int_mode_1")).Checked = True
+                    ' 1200 mV typed into FID of mode 3, then left as a click elsewhere does.
+                    Dim fid3 As TicControlLibrary.VoltageTracker = found(Of TicControlLibrary.VoltageTracker)(form, "FidMode3")
+                    found(Of Control)(fid3, "VoltageSpinner").Text = "1200"
+                    fid3.doValidate()
+                End Sub)
         click(form, "btnModeWrite")
         Dim after As New ModeParameters
         after.refresh()
         Assert.NotEqual(before.Long_integration_mode_1, after.Long_integration_mode_1)
-        Assert.Equal(fid, after.Vfid_mode3)
+        Assert.Equal(4915, after.Vfid_mode3)
         Notify.TicCmdObj.setAutoSensitivity(True, True, True)
         close(form)
     End Sub
@@ -154,7 +146,7 @@ Public Class FactoryTests
     Public Sub SystemTabSerialNumberSetsTheMacFromIt()
         Dim form As frmEngineering = engineering("tabSystem")
         Dim serial As Integer = CInt(found(Of NumericUpDown)(form, "numSerialNum").Value) Mod 65535 + 1
-        onUi(Sub() found(Of NumericUpDown)(form, "numSerialNum").Value = serial)
+        ui.onUi(Sub() found(Of NumericUpDown)(form, "numSerialNum").Value = serial)
         click(form, "btnSerialNumApply")
         Dim report As ArrayList = Notify.TicCmdObj.getStatusReport()
         Assert.Equal(serial, CInt(report(12)) * 256 + CInt(report(13)))
@@ -169,7 +161,7 @@ Public Class FactoryTests
         Notify.TicCmdObj.setAutoSensitivity(False, True, True)
         Notify.TicCmdObj.setCameraMode(2)
         Dim form As frmEngineering = engineering("tabCalibration")
-        onUi(Sub() found(Of NumericUpDown)(form, "numCalibColdTemp").Value = 55)
+        ui.onUi(Sub() found(Of NumericUpDown)(form, "numCalibColdTemp").Value = 55)
         Dim boxes As List(Of String) = ui.answer("", "", "", "")
         click(form, "btnFactoryCal")
         Assert.Equal({"Factory Calibration", "Factory Calibration - Mode 2", "Factory Calibration - Mode 2", "Factory Calibration"}, boxes)
@@ -187,10 +179,10 @@ Public Class FactoryTests
         Dim saved As New DSPParameters
         saved.refresh()
         ui.answer(file, "")
-        onUi(Sub() form.Menu.MenuItems(0).MenuItems(2).PerformClick())
+        ui.onUi(Sub() form.Menu.MenuItems(0).MenuItems(2).PerformClick())
         Notify.TicCmdObj.setSpatialFilter(True, saved.Spatial_filter_mode_setting Mod 4 + 1)
         ui.answer(file, "")
-        onUi(Sub() form.Menu.MenuItems(0).MenuItems(0).PerformClick())
+        ui.onUi(Sub() form.Menu.MenuItems(0).MenuItems(0).PerformClick())
         Assert.Equal(saved.Spatial_filter_mode_setting, CInt(found(Of NumericUpDown)(form, "numSpatialFilterMode").Value))
         Assert.Equal(saved.Mode2_return_threshold, CInt(found(Of NumericUpDown)(form, "numMode2_Return_Threshold").Value))
         close(form)
@@ -202,19 +194,19 @@ Public Class FactoryTests
         Dim grid As DataGrid = found(Of DataGrid)(form, "killPixDataGrid")
         Dim listed As Func(Of Integer) = Function() CType(grid.DataSource, DataSet).Tables(0).Rows.Cast(Of DataRow).ToList.FindIndex(Function(r) CInt(r("Row")) = 12 AndAlso CInt(r("Column")) = 34)
         click(form, "cmdEnterCorrection")
-        onUi(Sub()
-                 found(Of NumericUpDown)(form, "numRows").Value = 12
-                 found(Of NumericUpDown)(form, "numCols").Value = 34
-             End Sub)
+        ui.onUi(Sub()
+                    found(Of NumericUpDown)(form, "numRows").Value = 12
+                    found(Of NumericUpDown)(form, "numCols").Value = 34
+                End Sub)
         click(form, "btnKillPixel")
         Dim row As Integer = listed()
         Assert.True(row >= 0)
-        onUi(Sub()
-                 ' The mouse over the pixel's row picks the pixel that Restore acts on.
-                 Dim cell As Rectangle = grid.GetCellBounds(row, 1)
-                 GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0)})
-                 grid.ContextMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = "Restore").PerformClick()
-             End Sub)
+        ui.onUi(Sub()
+                    ' The mouse over the pixel's row picks the pixel that Restore acts on.
+                    Dim cell As Rectangle = grid.GetCellBounds(row, 1)
+                    GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.None, 0, cell.X + 2, cell.Y + 2, 0)})
+                    grid.ContextMenu.MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = "Restore").PerformClick()
+                End Sub)
         Assert.Equal(-1, listed())
         click(form, "cmdExitCorrection")
         close(form)
@@ -226,7 +218,7 @@ Public Class FactoryTests
         click(form, "btnUpdateDynCalRate")
         Assert.True(SaveSettingsPending.State)
         Dim boxes As List(Of String) = ui.answer("")
-        onUi(Sub() form.Close())
+        ui.onUi(Sub() form.Close())
         Assert.Single(boxes)
         Assert.False(SaveSettingsPending.State)
         Assert.False(form.Visible)
@@ -236,16 +228,16 @@ Public Class FactoryTests
     <Fact>
     Public Sub UsbSettingsDisconnectsAndIgnoresPlugEventsUntilClosed()
         Dim usb As CameraControl.frmEEPROM = Nothing
-        onUi(Sub()
-                 usb = New CameraControl.frmEEPROM
-                 usb.Show()
-             End Sub)
+        ui.onUi(Sub()
+                    usb = New CameraControl.frmEEPROM
+                    usb.Show()
+                End Sub)
         Assert.Equal(ConnectionState.State.disconnected, ConnectionState.CurrentState)
         Camera.Unplug()
         Camera.Plug()
-        onUi(Sub() Application.DoEvents())
+        ui.onUi(Sub() Application.DoEvents())
         Assert.Equal(ConnectionState.State.disconnected, ConnectionState.CurrentState)
-        onUi(Sub() usb.Close())
+        ui.onUi(Sub() usb.Close())
         Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
         Assert.True(Eeprom.isUSBState)
     End Sub
@@ -256,7 +248,7 @@ Public Class FactoryTests
         Dim shown As Func(Of String, Boolean) = Function(text) Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible AndAlso f.Text = text)
         For Each plugged As Boolean In {False, True}
             If plugged Then Camera.Plug() Else Camera.Unplug()
-            onUi(Sub() Application.DoEvents())
+            ui.onUi(Sub() Application.DoEvents())
             Dim state As String = If(plugged, "Camera connected", "Camera disconnected")
             Assert.Equal(state, CType(found(Of Control)(gui, "statusBar"), StatusBar).Panels(0).Text)
             Assert.True(shown(state))

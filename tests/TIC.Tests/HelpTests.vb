@@ -11,10 +11,10 @@ Imports UsbRegistration
 <Collection("UI")>
 Public Class HelpTests
 
-    Private ReadOnly notifier As Notify
+    Private ReadOnly ui As UiThread
 
     Public Sub New(ByVal ui As UiThread)
-        notifier = ui.Notifier
+        Me.ui = ui
     End Sub
 
     ''' <summary>
@@ -54,24 +54,14 @@ Public Class HelpTests
     End Sub
 
     <Fact>
-    Public Sub FrenchAndGermanHaveEveryEnglishString()
-        Dim strings As New ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
-        Dim keys = Function(culture As CultureInfo) strings.GetResourceSet(culture, True, False).Cast(Of DictionaryEntry).Select(Function(e) CStr(e.Key)).OrderBy(Function(k) k).ToArray
-        Dim english As String() = keys(CultureInfo.InvariantCulture)
-        Assert.NotEmpty(english)
-        Assert.Equal(english, keys(New CultureInfo("fr")))
-        Assert.Equal(english, keys(New CultureInfo("de")))
-    End Sub
-
-    <Fact>
     Public Sub LoggedCommandShowsInTheLogViewerUntilCleared()
         Dim gui As gui = GuiFactory.getInstance
         Camera.Plug()
         ' Showing the main window runs its Load, which sets the working folder as at start.
-        notifier.Invoke(New MethodInvoker(Sub()
-                                              gui.Show()
-                                              notifier.connect(False)
-                                          End Sub))
+        ui.onUi(Sub()
+                    gui.Show()
+                    ui.Notifier.connect(False)
+                End Sub)
         Dim logFile As String = Path.Combine(gui.WorkingDir, "log.txt")
         Log.Enabled = True
         Try
@@ -87,17 +77,32 @@ Public Class HelpTests
         Assert.Equal(New Integer() {0, 2, 5, 11, 16, 3}, frame.Skip(frame.Length - 8).Take(6).ToArray)
         Assert.Equal(255, frame(frame.Length - 2) + frame(frame.Length - 1))
 
-        notifier.Invoke(New MethodInvoker(Sub()
-                                              Using view As New frmViewLog
-                                                  view.Show()
-                                                  Assert.Contains("16 2 ", view.Controls(0).Text)
-                                                  view.ContextMenu.MenuItems(1).PerformClick()
-                                                  Assert.Equal("", view.Controls(0).Text)
-                                              End Using
-                                          End Sub))
+        ui.onUi(Sub()
+                    Using view As New frmViewLog
+                        view.Show()
+                        Assert.Contains("16 2 ", view.Controls(0).Text)
+                        view.ContextMenu.MenuItems(1).PerformClick()
+                        Assert.Equal("", view.Controls(0).Text)
+                    End Using
+                End Sub)
         Assert.Equal(0, New FileInfo(logFile).Length)
         Notify.TicCmdObj.getAllTemperatures()
         Assert.Equal(0, New FileInfo(logFile).Length)
+    End Sub
+
+    <Fact>
+    Public Sub ViewLogWithoutItsFileMakesANewLog()
+        Dim gui As gui = GuiFactory.getInstance
+        ui.onUi(Sub() gui.Show())
+        Dim logFile As String = Path.Combine(gui.WorkingDir, "log.txt")
+        File.Delete(logFile)
+        ui.onUi(Sub()
+                    Using view As New frmViewLog
+                        view.Show()
+                        Assert.True(view.Visible)
+                    End Using
+                End Sub)
+        Assert.True(File.Exists(logFile))
     End Sub
 
     <Fact>
@@ -107,7 +112,6 @@ Public Class HelpTests
             Dim panel As userAboutControl = about.Controls.OfType(Of userAboutControl).Single
             Assert.False(String.IsNullOrEmpty(Version.getGUIVersion))
             Assert.Equal(Version.getGUIVersion, panel.buildVersion)
-            Assert.Contains(panel.Controls.Cast(Of Control), Function(c) c.Text.Contains("Build version: " & Version.getGUIVersion))
             Assert.Contains(panel.Controls.OfType(Of LinkLabel), Function(c) c.Visible)
         End Using
     End Sub

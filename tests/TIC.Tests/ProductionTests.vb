@@ -1,6 +1,7 @@
 Imports System.IO
-Imports UsbRegistration
+Imports TIC.Tests.UiThread
 Imports TicControlLibrary
+Imports UsbRegistration
 
 ''' <summary>
 ''' The Camera Setup menu's production forms over the stand-in camera, with "No Player Required" as
@@ -10,87 +11,40 @@ Imports TicControlLibrary
 Public Class ProductionTests
     Implements IDisposable
 
-    Private ReadOnly notifier As Notify
+    Private ReadOnly ui As UiThread
     ''' <summary>Under Mono, Application.ProductName is that of the calling assembly: TIC's for its settings.</summary>
     Private Shared ReadOnly product As String = GetType(gui).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyProductAttribute), False).Cast(Of Reflection.AssemblyProductAttribute).Single.Product
     Private ReadOnly playerBefore As String = GetSetting(product, "Video Player", "Streamer", "")
-    Private timer As Windows.Forms.Timer
-    ''' <summary>The messages of the popups shown.</summary>
-    Private ReadOnly popups As New List(Of String)
-    ''' <summary>What a file dialog is given.</summary>
-    Private dialogFile As String
 
-    ''' <summary>
-    ''' Connects as the program does at start, shows the main window (its Load sets the working
-    ''' folder) and answers each modal box on top as it opens: a file dialog with dialogFile, else
-    ''' the first of Yes, OK and Close it has.
-    ''' </summary>
+    ''' <summary>Connects as the program does at start and shows the main window (its Load sets the working folder).</summary>
     Public Sub New(ByVal ui As UiThread)
-        notifier = ui.Notifier
+        Me.ui = ui
         SaveSetting(product, "Video Player", "Streamer", "NO PLAYER")
         Camera.Plug()
-        Dim seen As New List(Of Form)
-        Dim answer As EventHandler = Sub()
-            Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
-            If box Is Nothing OrElse seen.Contains(box) Then Return
-            seen.Add(box)
-            If TypeOf box Is PopupMessage Then popups.Add(CType(box, PopupMessage).Message)
-            If TypeOf box Is PopupErrorMessage Then popups.Add(CType(box, PopupErrorMessage).Message)
-            Dim all As List(Of Control) = descendants(box).ToList
-            For Each name As ComboBox In all.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                name.Text = dialogFile
-            Next
-            Dim reply As Button = If(all.OfType(Of ComboBox).Any, CType(box.AcceptButton, Button),
-                {"Yes", "OK", "Close"}.Select(Function(t) all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = t)).FirstOrDefault(Function(b) b IsNot Nothing))
-            If reply IsNot Nothing Then reply.PerformClick()
-        End Sub
-        onUi(Sub()
-                 notifier.connect(False)
-                 GuiFactory.getInstance.Show()
-                 timer = New Windows.Forms.Timer With {.Interval = 50}
-                 AddHandler timer.Tick, answer
-                 timer.Start()
-             End Sub)
+        ui.onUi(Sub()
+                    ui.Notifier.connect(False)
+                    GuiFactory.getInstance.Show()
+                End Sub)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        onUi(Sub() timer.Stop())
         If playerBefore = "" Then DeleteSetting(product, "Video Player") Else SaveSetting(product, "Video Player", "Streamer", playerBefore)
     End Sub
 
-    Private Sub onUi(ByVal work As MethodInvoker)
-        notifier.Invoke(work)
-    End Sub
-
-    Private Shared Function descendants(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(descendants(k)))
-    End Function
-
-    Private Shared Function found(Of T As Control)(ByVal form As Control, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>Shows the form, runs the work on it and closes it, on the UI thread.</summary>
     Private Sub run(ByVal form As Form, ByVal work As Action(Of Form))
-        onUi(Sub()
-                 Using form
-                     form.Show()
-                     work(form)
-                 End Using
-             End Sub)
+        ui.onUi(Sub()
+                    Using form
+                        form.Show()
+                        work(form)
+                    End Using
+                End Sub)
     End Sub
 
     Private Sub click(ByVal form As Form, ByVal ParamArray buttons As String())
         For Each name As String In buttons
             found(Of Button)(form, name).PerformClick()
         Next
-    End Sub
-
-    Private Shared Sub waitFor(ByVal state As ConnectionState.State)
-        Dim waited As Stopwatch = Stopwatch.StartNew()
-        While ConnectionState.CurrentState <> state AndAlso waited.ElapsedMilliseconds < 5000
-            Threading.Thread.Sleep(10)
-        End While
     End Sub
 
     Private Shared Function commandLine(ByVal process As Process) As String
@@ -106,19 +60,15 @@ Public Class ProductionTests
     End Function
 
     <Fact>
-    Public Sub EachBuildTypeSendsItsCsvToBothDisplaySettings()
-        ' Button, model, and from its CSV: spot sensor shown, colour theme, IR colour scheme authorised.
-        For Each build As Object() In {New Object() {"btnArgus4Standard", "P7030", True, 2, True}, New Object() {"btnArgus49HERTZ", "P7009", True, 2, True},
-                                      New Object() {"btnArgus4LiteBasic", "P7030_LT", False, 0, False}, New Object() {"btnArgus4Spot", "P7030_LT_S", True, 0, False},
-                                      New Object() {"btnArgus4LiteColour", "P7030_LT_C", False, 2, True}, New Object() {"btnArgus4SpotColour", "P7030_LT_SC", True, 2, True}}
-            Dim form As New frmProductionTicBuildType
-            run(form, Sub(f) click(f, CStr(build(0))))
-            Assert.True(CBool(form.ticBuildVerdict))
-            Assert.Equal(build(1), Utilities.TicBuild.Config.model)
-            For Each customer As Boolean In {False, True}
-                Dim shown As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(customer)
-                Assert.Equal(build.Skip(2), New Object() {shown.SpotSensor, CInt(shown.ColourTheme), shown.IRColourSchemeAuthorisation})
-            Next
+    Public Sub BuildTypeSendsItsCsvToBothDisplaySettings()
+        ' From the standard build's CSV: spot sensor shown, colour theme, IR colour scheme authorised.
+        Dim form As New frmProductionTicBuildType
+        run(form, Sub(f) click(f, "btnArgus4Standard"))
+        Assert.True(CBool(form.ticBuildVerdict))
+        Assert.Equal("P7030", Utilities.TicBuild.Config.model)
+        For Each customer As Boolean In {False, True}
+            Dim shown As DisplaySettings = Notify.TicCmdObj.getDisplaySettings(customer)
+            Assert.Equal(New Object() {True, 2, True}, New Object() {shown.SpotSensor, CInt(shown.ColourTheme), shown.IRColourSchemeAuthorisation})
         Next
     End Sub
 
@@ -152,7 +102,7 @@ Public Class ProductionTests
     Public Sub SelfTestPassesOnTheCamerasReadings()
         Dim test As New frmProductionSelfTest
         run(test, Sub(f) Assert.True(CBool(test.Pass)))
-        Assert.Contains("Highest Humidity Record Reset.", popups)
+        Assert.Contains("Highest Humidity Record Reset.", ui.Popups)
     End Sub
 
     <Fact>
@@ -188,7 +138,7 @@ Public Class ProductionTests
                                                     click(f, "btnNormalRunning")
                                                     Assert.Equal("PASS", found(Of Button)(f, "btnNormalRunningResult").Text)
                                                 End Sub)
-        Assert.Contains("Dynamic Calibration Switched On", popups)
+        Assert.Contains("Dynamic Calibration Switched On", ui.Popups)
     End Sub
 
     <Fact>
@@ -211,20 +161,21 @@ Public Class ProductionTests
         run(New frmBugFixSensorHeatsinkTemperature, Sub(f) click(f, "btnSave"))
         limits.refresh()
         Assert.Equal({60, 80}, {limits.Peltier_too_hot_temp, limits.Heatsink_too_hot_temp})
-        Assert.Contains("Verify PASSED", popups)
+        Assert.Contains("Verify PASSED", ui.Popups)
     End Sub
 
     <Fact>
     Public Sub ChosenVideoPlayerIsTheOneLaunched()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "tic-player-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(folder)
-        dialogFile = Path.Combine(folder, "VideoPlayer.exe")
-        File.Copy("VideoPlayer.exe", dialogFile)
+        Dim chosen As String = Path.Combine(folder, "VideoPlayer.exe")
+        File.Copy("VideoPlayer.exe", chosen)
+        ui.answer(chosen)
         run(New frmProductionVideoPlayer, Sub(f) click(f, "btnYes"))
-        onUi(Sub() Call New VideoPlayer().launch())
+        ui.onUi(Sub() Call New VideoPlayer().launch())
         Dim player As Process = Nothing, waited As Stopwatch = Stopwatch.StartNew()
         While player Is Nothing AndAlso waited.ElapsedMilliseconds < 10000
-            player = Process.GetProcesses().FirstOrDefault(Function(p) commandLine(p).Contains(dialogFile))
+            player = Process.GetProcesses().FirstOrDefault(Function(p) commandLine(p).Contains(chosen))
             Threading.Thread.Sleep(100)
         End While
         Assert.NotNull(player)

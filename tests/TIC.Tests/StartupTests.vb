@@ -1,3 +1,4 @@
+Imports TIC.Tests.UiThread
 Imports UsbRegistration
 
 ''' <summary>
@@ -7,10 +8,10 @@ Imports UsbRegistration
 <Collection("UI")>
 Public Class StartupTests
 
-    Private ReadOnly notifier As Notify
+    Private ReadOnly ui As UiThread
 
     Public Sub New(ByVal ui As UiThread)
-        notifier = ui.Notifier
+        Me.ui = ui
     End Sub
 
     ''' <summary>
@@ -19,18 +20,14 @@ Public Class StartupTests
     ''' </summary>
     Private Function start() As gui
         Dim gui As gui = GuiFactory.getInstance
-        notifier.Invoke(New MethodInvoker(Sub()
-                                              If gui.Visible Then notifier.connect(True) Else gui.Show()
-                                          End Sub))
+        ui.onUi(Sub()
+                    If gui.Visible Then ui.Notifier.connect(True) Else gui.Show()
+                End Sub)
         Return gui
     End Function
 
-    Private Shared Function found(ByVal gui As gui, ByVal name As String) As Control
-        Return gui.Controls.Find(name, True)(0)
-    End Function
-
     Private Shared Function status(ByVal gui As gui) As String
-        Return CType(found(gui, "statusBar"), StatusBar).Panels(0).Text
+        Return CType(found(Of Control)(gui, "statusBar"), StatusBar).Panels(0).Text
     End Function
 
     <Fact>
@@ -38,18 +35,18 @@ Public Class StartupTests
         Camera.Plug()
         Dim splash As frmAbout = Nothing
         Dim shown As Stopwatch = Stopwatch.StartNew()
-        notifier.Invoke(New MethodInvoker(Sub()
-                                              splash = New frmAbout(True)
-                                              splash.Show()
-                                              GuiFactory.getInstance.setSplash(splash)
-                                          End Sub))
+        ui.onUi(Sub()
+                    splash = New frmAbout(True)
+                    splash.Show()
+                    GuiFactory.getInstance.setSplash(splash)
+                End Sub)
         Assert.True(splash.IsDisposed)
         Assert.InRange(shown.ElapsedMilliseconds, 3000, 10000)
 
         Dim gui As gui = start()
         Assert.Equal("Camera connected", status(gui))
         Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
-        Assert.True(found(gui, "grpCameraImg").Enabled)
+        Assert.True(found(Of Control)(gui, "grpCameraImg").Enabled)
         Assert.True(gui.Menu.MenuItems(0).MenuItems(0).Enabled)
     End Sub
 
@@ -58,9 +55,9 @@ Public Class StartupTests
         Camera.Unplug()
         Dim gui As gui = start()
         Assert.Equal("Camera disconnected", status(gui))
-        Assert.False(found(gui, "grpCameraImg").Enabled)
+        Assert.False(found(Of Control)(gui, "grpCameraImg").Enabled)
         Assert.False(gui.Menu.MenuItems(0).MenuItems(0).Enabled)
-        Assert.True(found(gui, "grpFileImg").Enabled)
+        Assert.True(found(Of Control)(gui, "grpFileImg").Enabled)
         Camera.Plug()
     End Sub
 
