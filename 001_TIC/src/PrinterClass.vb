@@ -7,6 +7,7 @@ Public Class PrinterClass
 
 #Region " Variables "
 
+    Private document As Printing.PrintDocument
     Private grid As DataGrid
     ''' <summary>
     ''' The next row to print. It goes back to 0 once the last row is printed, so each print run
@@ -21,9 +22,10 @@ Public Class PrinterClass
     ''' <summary>
     ''' Purpose: binds the printer object to the document that prints and the grid it prints
     ''' </summary>
-    ''' <param name="document">the document that prints; its page settings are not read, as Mono throws on them where no printer is installed</param>
+    ''' <param name="document">the document that prints; its page settings give the paper and margins</param>
     ''' <param name="dataGrid">the grid whose table is printed</param>
     Public Sub New(ByVal document As Printing.PrintDocument, ByVal dataGrid As DataGrid)
+        Me.document = document
         grid = dataGrid
     End Sub
 
@@ -36,20 +38,21 @@ Public Class PrinterClass
     ''' <returns>True while rows remain for another page</returns>
     Public Function Print(ByVal g As Graphics, ByVal x As Single, ByVal y As Single) As Boolean
         Dim view As DataView = getView()
-        ' The page is the area the graphics draws on: the printer's page or the preview's bitmap
-        Dim page As RectangleF = g.VisibleClipBounds
+        ' The page is the document's paper, in hundredths of an inch as the page's graphics draws
+        Dim settings As Printing.PageSettings = document.DefaultPageSettings
+        Dim paper As New SizeF(settings.PaperSize.Width, settings.PaperSize.Height)
         Dim columnWidth, headerHeight, rowHeight, bottom As Single
         Dim rowsOnPage, i As Integer
         Dim rowCell As Cell
 
         If view Is Nothing OrElse view.Table.Columns.Count = 0 Then Return False
 
-        ' The columns share the width from x to as far from the right edge as x is from the left,
-        ' and the rows stop as far from the bottom edge.
-        columnWidth = (page.Right - 2 * x) / view.Table.Columns.Count
+        If settings.Landscape Then paper = New SizeF(paper.Height, paper.Width)
+        ' The columns share the width from x to the right margin, and the rows stop at the bottom margin.
+        columnWidth = (paper.Width - settings.Margins.Right - x) / view.Table.Columns.Count
         headerHeight = grid.HeaderFont.GetHeight(g) + 4
         rowHeight = grid.Font.GetHeight(g) + 4
-        bottom = page.Bottom - x
+        bottom = paper.Height - settings.Margins.Bottom
 
         ' Headings, repeated on every page
         For i = 0 To view.Table.Columns.Count - 1
@@ -78,16 +81,13 @@ Public Class PrinterClass
     End Function
 
     ''' <summary>
-    ''' Purpose: the rows as the grid shows them, whether it is bound to a view, a table or a data set
+    ''' Purpose: the rows as the grid shows them, whether it is bound to a view or to a data set's member
     ''' </summary>
     Private Function getView() As DataView
         If TypeOf grid.DataSource Is DataView Then
             Return DirectCast(grid.DataSource, DataView)
-        ElseIf TypeOf grid.DataSource Is DataTable Then
-            Return DirectCast(grid.DataSource, DataTable).DefaultView
-        ElseIf TypeOf grid.DataSource Is DataSet AndAlso DirectCast(grid.DataSource, DataSet).Tables.Count > 0 Then
-            If grid.DataMember = "" Then Return DirectCast(grid.DataSource, DataSet).Tables(0).DefaultView
-            If DirectCast(grid.DataSource, DataSet).Tables(grid.DataMember) IsNot Nothing Then Return DirectCast(grid.DataSource, DataSet).Tables(grid.DataMember).DefaultView
+        ElseIf TypeOf grid.DataSource Is DataSet AndAlso DirectCast(grid.DataSource, DataSet).Tables(grid.DataMember) IsNot Nothing Then
+            Return DirectCast(grid.DataSource, DataSet).Tables(grid.DataMember).DefaultView
         End If
         Return Nothing
     End Function
@@ -97,7 +97,19 @@ Public Class PrinterClass
     ''' </summary>
     Private Sub drawCell(ByVal g As Graphics, ByVal printCell As Cell)
         Dim format As New StringFormat(StringFormatFlags.NoWrap)
-        Dim rect As RectangleF = printCell.RectangleLocation
+        Dim unit As GraphicsUnit = g.PageUnit
+        Dim unitsPerPoint As Single = 1
+        Dim rect As RectangleF
+
+        ' Mono places a printer's text in points whatever the page unit, so on paper the cell is
+        ' drawn in points, at the page units this graphics takes for a point. A preview draws as is.
+        If Not document.PrintController.IsPreview Then
+            unitsPerPoint = printCell.Font.GetHeight(g)
+            g.PageUnit = GraphicsUnit.Point
+            unitsPerPoint /= printCell.Font.GetHeight(g)
+        End If
+        rect = printCell.RectangleLocation
+        rect = New RectangleF(rect.X / unitsPerPoint, rect.Y / unitsPerPoint, rect.Width / unitsPerPoint, rect.Height / unitsPerPoint)
 
         Select Case printCell.Alignment
             Case HorizontalAlignment.Center : format.Alignment = StringAlignment.Center
@@ -109,6 +121,7 @@ Public Class PrinterClass
 
         g.DrawRectangle(Pens.Black, rect.X, rect.Y, rect.Width, rect.Height)
         g.DrawString(printCell.CText, printCell.Font, Brushes.Black, New RectangleF(rect.X + 2, rect.Y, rect.Width - 4, rect.Height), format)
+        g.PageUnit = unit
     End Sub
 
 #End Region

@@ -1409,6 +1409,7 @@ Public Class frmStatusReport
         ' through printDocumentPrintPage.
         Dim result As Boolean
         Dim myWin32Exception As System.ComponentModel.Win32Exception
+        Dim controller As System.Drawing.Printing.PrintController
 
         ' New printer object
         PrintC = New PrinterClass(prntStatusReportDocument, dataGrid)
@@ -1419,8 +1420,13 @@ Public Class frmStatusReport
                 prntStatusReportDocument.Print()
             Else
                 ' PrintPreviewDialog1 is tied to prntStatusReportDocument in the designer, so the
-                ' preview renders through the same PrintPage handler.
+                ' preview renders through the same PrintPage handler. Mono's preview prints through
+                ' a controller that the print dialog left on the document, so it is given none, and
+                ' the printing one comes back after.
+                controller = prntStatusReportDocument.PrintController
+                prntStatusReportDocument.PrintController = Nothing
                 PrintPreviewDialog1.ShowDialog()
+                prntStatusReportDocument.PrintController = controller
             End If
 
             printTab = True

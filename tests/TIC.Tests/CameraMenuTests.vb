@@ -180,29 +180,36 @@ Public Class CameraMenuTests
     End Sub
 
     <Fact>
-    Public Sub PrinterClassPrintsEveryRowOverAsManyPagesAsTheyNeed()
-        Dim table As New DataTable("rows")
-        table.Columns.Add("Name")
-        table.Columns.Add("Value")
-        For i As Integer = 1 To 130
-            table.Rows.Add("", "")
+    Public Sub PrintDrawsEveryRowOfTheTabOverAsManyPagesAsTheyNeed()
+        Dim controller As New Printing.PreviewPrintController
+        Dim rows As Integer
+        ui.onUi(Sub()
+                    Using report As New frmStatusReport
+                        report.Show()
+                        Dim grid As DataGrid = found(Of DataGrid)(report, "grdStatusInfo")
+                        rows = report.BindingContext(grid.DataSource, grid.DataMember).Count
+                        Dim document As Printing.PrintDocument = CType(report.GetType.GetProperty("prntStatusReportDocument", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(report), Printing.PrintDocument)
+                        document.PrintController = controller
+                        ' Short paper (8.27 by 5.5 inches) with a 0.2 inch bottom margin.
+                        document.DefaultPageSettings.PaperSize = New Printing.PaperSize("Short", 827, 550)
+                        document.DefaultPageSettings.Margins = New Printing.Margins(100, 100, 100, 20)
+                        ui.answer(Nothing)
+                        report.Menu.MenuItems(0).MenuItems.Cast(Of MenuItem).First(Function(m) m.Text = strings.GetString("mnuFilePrint")).PerformClick()
+                    End Using
+                End Sub)
+        ' Cell borders that cross the whole table (x 100 to the right margin, 727): the heading's top and bottom, then one a row.
+        Dim printed As New List(Of Integer), lowest As New List(Of Integer)
+        For Each page As Printing.PreviewPageInfo In controller.GetPreviewPageInfo()
+            Dim picture As Bitmap = CType(page.Image, Bitmap)
+            Dim across As Func(Of Integer, Boolean) = Function(y) {101, 300, 600, 722}.All(Function(x) picture.GetPixel(x, y).R < 128)
+            Dim lines As List(Of Integer) = Enumerable.Range(1, picture.Height - 1).Where(Function(y) across(y) AndAlso Not across(y - 1)).ToList
+            printed.Add(lines.Count - 2)
+            lowest.Add(lines.Last)
         Next
-        Dim printed As New List(Of Integer)
-        Using grid As New DataGrid With {.DataSource = table}
-            Dim printer As New PrinterClass(New Printing.PrintDocument, grid)
-            Dim more As Boolean = True
-            While more
-                Using page As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(page)
-                    g.Clear(Color.White)
-                    more = printer.Print(g, 100, 100)
-                    ' Cell borders met down the table's left edge: the heading's top and bottom, then one a row.
-                    Dim lines As Integer = Enumerable.Range(1, 1168).Count(Function(y) page.GetPixel(101, y).R < 128 AndAlso page.GetPixel(101, y - 1).R >= 128)
-                    printed.Add(lines - 2)
-                End Using
-            End While
-        End Using
-        Assert.InRange(printed.Count, 3, 4)
-        Assert.Equal(130, printed.Sum)
+        Assert.Equal(rows, printed.Sum)
+        Assert.True(printed.Count > 1)
+        ' Full pages end at most a row above the bottom margin.
+        Assert.InRange(lowest(0), 530 - 30, 530)
     End Sub
 
     <Fact>

@@ -87,6 +87,7 @@ Public Class UiThread
     ''' </summary>
     Public Function answer(ByVal ParamArray replies As Object()) As List(Of String)
         Dim captions As New List(Of String)
+        If replies Is Nothing Then replies = {Nothing}      ' answer(Nothing)
         SyncLock Me.replies
             For Each reply As Object In replies
                 Me.replies.Enqueue(New KeyValuePair(Of Object, List(Of String))(reply, captions))
