@@ -49,9 +49,11 @@ Public Class PopupMessage : Inherits System.Windows.Forms.Form
         End Get
     End Property
     ''' <summary>
-    ''' A single tick ends the popup, and the timer is stopped first.
+    ''' The first tick while the popup is enabled ends it, and the timer is stopped first. While a box
+    ''' is open over the popup it is disabled and can't close, so the timer runs on until that box closes.
     ''' </summary>
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
+        If Not Me.Enabled Then Return
         Timer.Stop()
         Me.Close()
     End Sub

@@ -99,13 +99,17 @@ Public Class ImageTests
     <Fact>
     Public Sub CancelledDownloadStopsAndSaysSo()
         Dim panel As ThumbnailPanel = emptyCanvas()
-        Dim boxes As List(Of String) = ui.answer(DialogResult.Yes, Nothing)
-        ui.onUi(Sub()
-                    panel.getAllThumbnails()
-                    raise(GuiFactory.getInstance.getCancelLink, "OnClick", EventArgs.Empty)
-                End Sub)
+        Dim boxes As List(Of String) = ui.answer(DialogResult.Yes, TimeSpan.FromSeconds(2))
+        ui.onUi(Sub() panel.getAllThumbnails())
+        ui.Notifier.BeginInvoke(New MethodInvoker(Sub() raise(GuiFactory.getInstance.getCancelLink, "OnClick", EventArgs.Empty)))
         Assert.True(SpinWait.SpinUntil(Function() boxes.Count = 2, 20000))
         Assert.InRange(panel.Controls.Count, 0, Notify.TicCmdObj.getnumPics() - 1)
+        ' The "Cancelling..." popup's second ran out under the "Cancelled" box; it goes once that box is answered.
+        Dim popupOpen As Boolean = True
+        Assert.True(SpinWait.SpinUntil(Function()
+                                           ui.onUi(Sub() popupOpen = Application.OpenForms.OfType(Of TicControlLibrary.PopupMessage).Any)
+                                           Return Not popupOpen
+                                       End Function, 3000))
     End Sub
 
     <Fact>

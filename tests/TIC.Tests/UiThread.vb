@@ -19,6 +19,7 @@ Public Class UiThread
     Private ReadOnly seen As New List(Of Form)
     ''' <summary>The replies given to answer, each with the list that its box's caption goes to.</summary>
     Private ReadOnly replies As New Queue(Of KeyValuePair(Of Object, List(Of String)))
+    Private heldSince As Date
 
     Public Sub New()
         Dim made As Notify = Nothing
@@ -83,7 +84,8 @@ Public Class UiThread
 
     ''' <summary>
     ''' Has the next modal boxes answered in turn with replies: a file name for a file dialog, a
-    ''' DialogResult as the box's result, or Nothing for its default button. Gives the boxes' captions.
+    ''' DialogResult as the box's result, Nothing for its default button, or a TimeSpan to leave the box
+    ''' open that long before its default button. Gives the boxes' captions.
     ''' </summary>
     Public Function answer(ByVal ParamArray replies As Object()) As List(Of String)
         Dim captions As New List(Of String)
@@ -103,7 +105,7 @@ Public Class UiThread
     ''' </summary>
     Private Sub answerBox(ByVal sender As Object, ByVal e As EventArgs)
         Dim box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
-        If box Is Nothing OrElse seen.Contains(box) Then Return
+        If box Is Nothing OrElse seen.Contains(box) OrElse held(box) Then Return
         seen.Add(box)
         If TypeOf box Is PopupMessage Then Popups.Add(CType(box, PopupMessage).Message) : Return
         If TypeOf box Is PopupErrorMessage Then Popups.Add(CType(box, PopupErrorMessage).Message) : Return
@@ -127,6 +129,17 @@ Public Class UiThread
         Dim button As Button = If(replied, CType(box.AcceptButton, Button), {"Yes", "OK", "Close"}.Select(Function(t) all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = t)).FirstOrDefault(Function(b) b IsNot Nothing))
         If button IsNot Nothing Then button.PerformClick()
     End Sub
+
+    ''' <summary>True while the next reply, a TimeSpan, says to leave box (not a popup) open longer.</summary>
+    Private Function held(ByVal box As Form) As Boolean
+        SyncLock replies
+            If TypeOf box Is PopupMessage OrElse replies.Count = 0 OrElse Not TypeOf replies.Peek.Key Is TimeSpan Then Return False
+            If heldSince = Nothing Then heldSince = Date.Now
+            If Date.Now - heldSince < CType(replies.Peek.Key, TimeSpan) Then Return True
+            heldSince = Nothing
+            Return False
+        End SyncLock
+    End Function
 
     Private Shared Function descendants(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(descendants(k)))
