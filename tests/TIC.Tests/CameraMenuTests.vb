@@ -163,20 +163,15 @@ Public Class CameraMenuTests
 
     <Fact>
     Public Sub RemoteControlVideoWhileUnpluggedSaysTheCameraIsNotConnected()
-        Camera.Unplug()
-        waitFor(ConnectionState.State.disconnected)
-        Try
-            ui.onUi(Sub()
-                        Using remote As New frmRemoteControl
-                            remote.Show()
-                            raise(found(Of Panel)(remote, "panelVideo"), "OnClick", EventArgs.Empty)
-                        End Using
-                    End Sub)
-            Assert.Contains(strings.GetString("MsgBoxDeviceNotConnected"), ui.Popups)
-        Finally
-            Camera.Plug()
-            waitFor(ConnectionState.State.connected)
-        End Try
+        whileUnplugged(Sub()
+                           ui.onUi(Sub()
+                                       Using remote As New frmRemoteControl
+                                           remote.Show()
+                                           raise(found(Of Panel)(remote, "panelVideo"), "OnClick", EventArgs.Empty)
+                                       End Using
+                                   End Sub)
+                           Assert.Contains(strings.GetString("MsgBoxDeviceNotConnected"), ui.Popups)
+                       End Sub)
     End Sub
 
     <Fact>

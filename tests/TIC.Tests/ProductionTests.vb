@@ -188,17 +188,10 @@ Public Class ProductionTests
                                                    Assert.Equal("PASS", found(Of Button)(f, "btnUSBsetupResult").Text)
                                                    Assert.True(found(Of Button)(f, "btnSetStartingValues").Enabled)
                                                End Sub)
-        Camera.Unplug()
-        waitFor(ConnectionState.State.disconnected)
-        Try
-            run(New frmProductionSetupSubAssembly, Sub(f)
-                                                       Assert.False(found(Of Button)(f, "btnUSBsetupResult").Visible)
-                                                       Assert.False(found(Of Button)(f, "btnSetStartingValues").Enabled)
-                                                   End Sub)
-        Finally
-            Camera.Plug()
-            waitFor(ConnectionState.State.connected)
-        End Try
+        whileUnplugged(Sub() run(New frmProductionSetupSubAssembly, Sub(f)
+                                                                        Assert.False(found(Of Button)(f, "btnUSBsetupResult").Visible)
+                                                                        Assert.False(found(Of Button)(f, "btnSetStartingValues").Enabled)
+                                                                    End Sub))
     End Sub
 
     <Fact>

@@ -82,6 +82,18 @@ Public Class UiThread
         Assert.Equal(state, ConnectionState.CurrentState)
     End Sub
 
+    ''' <summary>Runs work with the stand-in camera unplugged, and plugs it back in after.</summary>
+    Public Shared Sub whileUnplugged(ByVal work As Action)
+        Camera.Unplug()
+        waitFor(ConnectionState.State.disconnected)
+        Try
+            work()
+        Finally
+            Camera.Plug()
+            waitFor(ConnectionState.State.connected)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Has the next modal boxes answered in turn with replies: a file name for a file dialog, a
     ''' DialogResult as the box's result, Nothing for its default button, or a TimeSpan to leave the box
