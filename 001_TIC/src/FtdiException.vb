@@ -98,6 +98,8 @@ Public Class FtdiException
                 Return "WRITE_FAIL"
             Case Reason.READ_TIME_OUT
                 Return "READ_TIME_OUT"
+            Case Reason.FT_IO_ERROR, Reason.FT_EEPROM_READ_FAILED, Reason.FT_EEPROM_WRITE_FAILED, Reason.FT_EEPROM_ERASE_FAILED, Reason.FT_EEPROM_NOT_PRESENT, Reason.FT_EEPROM_NOT_PROGRAMMED
+                Return Me.r.ToString()
             Case Else
                 Return "Not defined in Exception Sepecification"
         End Select
