@@ -23,6 +23,9 @@ Public Class ImageZoom
     Public Sub initialisePic(ByVal thumb As ImageThumbnail)
         Me.thumb = thumb
         ' force the thumbmenu to use the ZoomInImage for all manipulations. 
+        If Not thumbMenu Is Nothing Then
+            thumbMenu.Dispose()
+        End If
         thumbMenu = New ThumbMenu(thumb, True)
 
         Dim image As TicImage = thumb.getImage()
