@@ -59,8 +59,11 @@ Public Class SerializableData
             'Performs a blocking read of file
             Dim fs As New FileStream(filename, FileMode.Open)
 
-            load = load(fs, newType)
-            fs.Close()
+            Try
+                load = load(fs, newType)
+            Finally
+                fs.Close()
+            End Try
 
         End If
 
