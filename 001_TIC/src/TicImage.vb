@@ -134,8 +134,9 @@ Public Class TicImage
     Public Sub clear()
 
         m_image.Dispose()
-        m_pictureData.Remove(m_pictureData)
-        m_rawHeader.Remove(m_rawHeader)
+        m_pictureData.Clear()
+        m_rawHeader.Clear()
+        m_temperatureData.Clear()
 
     End Sub
 
@@ -425,6 +426,7 @@ Public Class TicImage
             PixelFormat = Imaging.PixelFormat.Format24bppRgb
         End If
 
+        picture.Dispose()
         picture = New Bitmap(imageSize.Width, imageSize.Height, PixelFormat)
 
         'Only customise pallete when not made heatmarker route
@@ -539,9 +541,11 @@ Public Class TicImage
 
                     imagePalette.Entries(index) = Color.FromArgb(index, index, index)
 
-                    'No need to define a lookup table as a greyscale pallete will be used.
-                    Return sourceImage
                 Next
+
+                'No need to define a lookup table as a greyscale pallete will be used.
+                sourceImage.Palette = imagePalette
+                Return sourceImage
 
         End Select
 
@@ -747,10 +751,14 @@ Public Class TicImage
         sf.Alignment = System.Drawing.StringAlignment.Near
         sf.LineAlignment = System.Drawing.StringAlignment.Near
 
-        GrafX.DrawString(text, New Font("Arial", 8, GraphicsUnit.Point), Brushes.Black, New RectangleF(10, 140, 180, 70), sf)
+        Dim labelFont As New Font("Arial", 8, GraphicsUnit.Point)
+        GrafX.DrawString(text, labelFont, Brushes.Black, New RectangleF(10, 140, 180, 70), sf)
 
         'End Drawing session.
         GrafX.Dispose()
+        labelFont.Dispose()
+        sf.Dispose()
+        BlackPen.Dispose()
 
         Return newImage
 
