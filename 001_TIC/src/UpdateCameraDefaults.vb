@@ -7,8 +7,7 @@ Public Class UpdateCameraDefaults
         New Resources.ResourceManager("TIC.LanguageStrings", GetType(gui).Assembly)
 
     ''' <summary>
-    ''' Success reflects reading the whole file. The Boolean returned by Network for each line is
-    ''' not examined here.
+    ''' Success reflects reading the whole file and Network applying every "IP" line.
     ''' </summary>
     Public Sub defaults()
         'Network
@@ -24,15 +23,16 @@ Public Class UpdateCameraDefaults
 #Region "private method - set the network (sets class properties using passed in arraylist)"
     Private Function loadNetworkSettingCSV() As Boolean
 
+        Dim objStreamReader As StreamReader = Nothing
 
         Try
+            Dim allApplied As Boolean = True
             'Array to hold SPLIT.. values
             Dim IP As Array 'text for ip address segment of the ini file
             ' Each line is "KEY,value"; only the "IP" key is acted on in Network.
             Dim sPath As String = gui.WorkingDir & "\tordeLix_ip.ini"
 
             'Open ini file and begin reading it
-            Dim objStreamReader As StreamReader
             objStreamReader = New StreamReader(sPath)
             'Loop till can read no more
             Do While objStreamReader.Peek <> -1
@@ -42,7 +42,9 @@ Public Class UpdateCameraDefaults
                 ' comma makes IP(1) throw, which ends the read and returns False.
                 If IP(0) <> "" Then
                     'Pass network values from the file into set camera functions
-                    Network(IP, IP(1))
+                    If Not Network(IP, IP(1)) AndAlso IP(0) = "IP" Then
+                        allApplied = False
+                    End If
 
                 End If
             Loop
@@ -50,12 +52,16 @@ Public Class UpdateCameraDefaults
             'Close network file stream
             objStreamReader.Close()
 
-            Return True
+            Return allApplied
 
         Catch exMain As Exception
             'Display error message on screen
             MsgBox(exMain.Message, MsgBoxStyle.Critical, "File Not Found")
             Return False
+        Finally
+            If objStreamReader IsNot Nothing Then
+                objStreamReader.Close()
+            End If
         End Try
 
     End Function
@@ -104,7 +110,8 @@ Public Class UpdateCameraDefaults
 
                     ' At least four dotted parts are needed, or the index throws. Exit Function
                     ' here returns False.
-                    If (iparray(0) > 255) Or (iparray(1) > 255) Or (iparray(2) > 255) Or (iparray(3) > 255) Then
+                    If (iparray.Count > 4) Or (iparray(0) > 255) Or (iparray(1) > 255) Or (iparray(2) > 255) Or (iparray(3) > 255) _
+                        Or (iparray(0) < 0) Or (iparray(1) < 0) Or (iparray(2) < 0) Or (iparray(3) < 0) Then
                         TicMessage.PopupErrorMsgBox("Error: Invalid IP address, range must be 0 - 255", 4000)
                         Exit Function
                     End If
