@@ -75,7 +75,7 @@ Public Class Version
                             Case 1
                                 Return "Windows 2008 R2 / Windows 7"
                             Case 2
-                                Return "Windows 7"
+                                Return "Windows 8"
                         End Select
                     Case Else
                         Return "Unknown"
