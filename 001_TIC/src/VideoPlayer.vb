@@ -30,7 +30,7 @@ Public Class VideoPlayer
 
         If playerFullPath <> "NO PLAYER" Then
             pia = New FileInfo(playerFullPath)
-            playerName = playerFullPath.Substring(playerFullPath.LastIndexOf("\") + 1, playerFullPath.LastIndexOf(".exe") - playerFullPath.LastIndexOf("\") - 1)
+            playerName = Path.GetFileNameWithoutExtension(playerFullPath)
         End If
 
         Try
