@@ -66,6 +66,10 @@ Partial Public Class frmEngineering
                 Try
                     Me.Refresh()
                     saveCurrentSettings()
+                    If SaveSettingsPending.State Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                 Catch sle As SiLabsException
                     Cursor.Current = Cursors.Default
                     MsgBox(sle.ToString(), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
@@ -185,8 +189,8 @@ Partial Public Class frmEngineering
     End Sub
 
     Private Sub pnlNorth_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlNorth.MouseUp
-        ' Releasing the panel stops the repeat started on MouseDown. A single step is made only
-        ' when no repeat is running.
+        ' Releasing the panel stops the repeat started on MouseDown. A single step is made on
+        ' MouseDown, so a short click still moves the cursor once.
         If (timerCursor.Enabled = True) Then
             timerCursor.Stop()
             timerCursor.Enabled = False
@@ -197,6 +201,7 @@ Partial Public Class frmEngineering
 
     Private Sub pnlNorth_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlNorth.MouseDown
         curCursorDirection = CURSOR_POSITION.NORTH
+        moveCursor(CURSOR_POSITION.NORTH)
         timerCursor.Enabled = True
         timerCursor.Start()
     End Sub
@@ -212,6 +217,7 @@ Partial Public Class frmEngineering
 
     Private Sub pnlSouth_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlSouth.MouseDown
         curCursorDirection = CURSOR_POSITION.SOUTH
+        moveCursor(CURSOR_POSITION.SOUTH)
         timerCursor.Enabled = True
         timerCursor.Start()
     End Sub
@@ -227,6 +233,7 @@ Partial Public Class frmEngineering
 
     Private Sub pnlEast_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlEast.MouseDown
         curCursorDirection = CURSOR_POSITION.EAST
+        moveCursor(CURSOR_POSITION.EAST)
         timerCursor.Enabled = True
         timerCursor.Start()
     End Sub
@@ -242,6 +249,7 @@ Partial Public Class frmEngineering
 
     Private Sub pnlWest_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlWest.MouseDown
         curCursorDirection = CURSOR_POSITION.WEST
+        moveCursor(CURSOR_POSITION.WEST)
         timerCursor.Enabled = True
         timerCursor.Start()
     End Sub
