@@ -61,8 +61,9 @@ Public Class frmAbout
     Public Sub mainGuiReady()
         ' Repaint first so the form is drawn before the thread sleeps.
         Me.Refresh()
-        If timer.getElaspedTimeinMilliSec < 3000 Then
-            System.Threading.Thread.Sleep(CInt(3000 - timer.getElaspedTimeinMilliSec))
+        Dim elapsed As Long = timer.getElaspedTimeinMilliSec
+        If elapsed < 3000 Then
+            System.Threading.Thread.Sleep(CInt(3000 - elapsed))
         End If
 
         Me.Close()
