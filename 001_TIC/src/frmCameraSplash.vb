@@ -58,14 +58,20 @@ Public Class frmCameraSplash
         'If the image was selected
         If result = DialogResult.OK Then
             Try
-                Me.image = Image.FromFile(openFileDialog.FileName.ToString())
+                Dim loaded As Image = Image.FromFile(openFileDialog.FileName.ToString())
                 ' An image of any other size is refused before it reaches splashBox or enables
                 ' sending.
-                If (image.Size.Width <> IMAGE_WIDTH) Or (image.Size.Height <> IMAGE_HEIGHT) Then
+                If (loaded.Size.Width <> IMAGE_WIDTH) Or (loaded.Size.Height <> IMAGE_HEIGHT) Then
+                    loaded.Dispose()
                     MsgBox(LocRM.GetString("MsgBoxSplashNotCorrectSize"), MsgBoxStyle.OKOnly + MsgBoxStyle.Information, LocRM.GetString("ImageFormatErrorTitle"))
                     Exit Sub
                 End If
+                Dim previous As Image = Me.image
+                Me.image = loaded
                 splashBox.Image = image
+                If Not previous Is Nothing Then
+                    previous.Dispose()
+                End If
 
                 ' enable the send to camera menu items
                 mItmCustomSend.Enabled = True
@@ -153,8 +159,21 @@ Public Class frmCameraSplash
 
         Dim b As Bitmap
 
+        Dim stream As System.IO.MemoryStream
+
         ' get the image data from the picture box (as stream)
-		b = New Bitmap(convertImageToStream(image))
+		stream = convertImageToStream(image)
+		b = New Bitmap(stream)
+
+		Try
+		If b.PixelFormat <> Drawing.Imaging.PixelFormat.Format8bppIndexed AndAlso b.PixelFormat <> Drawing.Imaging.PixelFormat.Format24bppRgb Then
+			Dim source As Bitmap = b
+			b = New Bitmap(source.Width, source.Height, Drawing.Imaging.PixelFormat.Format24bppRgb)
+			Using g As Graphics = Graphics.FromImage(b)
+				g.DrawImage(source, 0, 0, source.Width, source.Height)
+			End Using
+			source.Dispose()
+		End If
 
 		' clear any existing saved splash
 		If Notify.TicCmdObj.splashSaved(custom) Then
@@ -170,8 +189,8 @@ Public Class frmCameraSplash
 
 		System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-		' Only 8-bit indexed and 24-bit RGB images are read; for any other format the arrays stay
-		' empty, convert16bppRgb565 adds nothing and an empty list is sent.
+		' Only 8-bit indexed and 24-bit RGB images are read; any other format was converted to
+		' 24-bit RGB above.
 		If b.PixelFormat = Drawing.Imaging.PixelFormat.Format8bppIndexed Then
 			getImageData(b, pixelData, colPalette)
 		ElseIf b.PixelFormat = Drawing.Imaging.PixelFormat.Format24bppRgb Then
@@ -181,6 +200,10 @@ Public Class frmCameraSplash
         convert16bppRgb565(b.PixelFormat)
 
         Notify.TicCmdObj.setSplashScreen(custom, rgbData)
+		Finally
+			b.Dispose()
+			stream.Dispose()
+		End Try
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
