@@ -208,7 +208,7 @@ Public Class frmCustomerSettings
             Notify.TicCmdObj.setDisplaySettings(True, custSettings.compile)
         Catch ex As SiLabsException
             Cursor.Current = Cursors.Default
-            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
+            Throw
         End Try
     End Sub
 
