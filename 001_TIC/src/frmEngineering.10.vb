@@ -321,6 +321,7 @@ Partial Public Class frmEngineering
         End With
         If camerInitFileOpenDialog.ShowDialog() = DialogResult.OK Then
             Dim fileread As New StreamReader(camerInitFileOpenDialog.FileName)
+            Try
             str2 = ""
             While fileread.Peek <> -1
                 str2 = fileread.ReadLine()
@@ -354,7 +355,9 @@ Partial Public Class frmEngineering
                     End If
                 End If
             End While
+            Finally
             fileread.Close()
+            End Try
         End If
     End Sub
     Private Sub loadNetworkSettingCSV()
