@@ -275,9 +275,11 @@ Partial Public Class frmEngineering
         ' Repaints the form before the blocking camera calls take the UI thread.
         Me.Refresh()
         writeDisplaySettings(customer)
-        ' The values are written first and then saved, so the save persists what was just
-        ' sent.
-        saveSettings(customer)
+        ' The values are written first and then saved only if the write succeeded, so the
+        ' save persists what was just sent.
+        If displayWriteOk Then
+            saveSettings(customer)
+        End If
         If Not customer Then
             btnDisplayPermWrite.BalloonTitle = "Factory Settings"
             btnDisplayPermWrite.BalloonContent = "These settings will not be visually shown on the Camera." & vbCrLf & "For this task switch to Customer Settings."
@@ -297,8 +299,11 @@ Partial Public Class frmEngineering
         refreshTabs(engineeringTab, Nothing)
     End Sub
 
+    Private displayWriteOk As Boolean
+
     ''' <summary>Writes display settings from the display to the Tic via the Ticlib.</summary>
     Private Sub writeDisplaySettings(ByVal customer As Boolean)
+        displayWriteOk = False
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -328,6 +333,7 @@ Partial Public Class frmEngineering
             ' settings must already hold an object from readDisplaySettings. Fields not
             ' assigned above keep the values last loaded.
             Notify.TicCmdObj.setDisplaySettings(customer, settings.compile())
+            displayWriteOk = True
 
             Cursor.Current = Cursors.Default
 
@@ -369,12 +375,14 @@ Partial Public Class frmEngineering
             settings = Notify.TicCmdObj.getDisplaySettings(False)
 
             ' This reloads the settings object and the form from the camera for the selected
-            ' store, replacing what was read just above. The write that follows sends these
-            ' form values to the factory store whichever view is selected.
+            ' store, replacing what was read just above. When the factory view is selected,
+            ' the write that follows sends these form values to the factory store.
             readDisplaySettings(Nothing, IIf(cmbDisplaySettings.SelectedIndex = 1, True, False))
 
             'if factory defaults are checked force contents into factory store
-            writeDisplaySettings(False)
+            If cmbDisplaySettings.SelectedIndex <> 1 Then
+                writeDisplaySettings(False)
+            End If
 
             Cursor.Current = Cursors.Default
 
