@@ -54,12 +54,15 @@ Public Class frmProductionLiteSelfTest
             ' Auto sensitivity is turned off while the operator judges modes 0 to 2 and turned
             ' back on only after the camera returns to mode 0.
             controlAutoSensitivityMode(False)
-            '1.2. Picture Check - Modes 0-2
-            modeSceneCheck(&H0)
-            modeSceneCheck(&H1)
-            modeSceneCheck(&H2)
-            Notify.TicCmdObj.setCameraMode(0) 'Tic Addendum
-            controlAutoSensitivityMode(True)
+            Try
+                '1.2. Picture Check - Modes 0-2
+                modeSceneCheck(&H0)
+                modeSceneCheck(&H1)
+                modeSceneCheck(&H2)
+            Finally
+                Notify.TicCmdObj.setCameraMode(0) 'Tic Addendum
+                controlAutoSensitivityMode(True)
+            End Try
             '2    1.3 Resetting Records
             selfTestResetRecords()
             Cursor.Current = Cursors.Default
