@@ -359,7 +359,10 @@ Partial Public Class frmProductionSetHistogramTest
 
             Cursor.Current = Cursors.WaitCursor
 
-            histogram(False)
+            Try
+                histogram(False)
+            Catch exHist As SiLabsException
+            End Try
 
 
             Cursor.Current = Cursors.Default
