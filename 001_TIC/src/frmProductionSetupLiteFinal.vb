@@ -102,6 +102,8 @@ Public Class frmProductionSetupLiteFinal
         Dim currentDefaultSettings(2) As Boolean       'before zoom & mask to measure focus
         Dim displaySettings As New DisplaySettings
         Dim cmdStr As ArrayList
+        Dim settingsStored As Boolean = False
+        Dim testPassed As Boolean
 
         btnFocusVerdict.Visible = False
         Try
@@ -118,6 +120,7 @@ Public Class frmProductionSetupLiteFinal
             currentTestSettings(0) = displaySettings.SpotSensorAuthorisation
             currentTestSettings(1) = displaySettings.SpotSensor
             currentTestSettings(2) = displaySettings.ZoomX2Authorisation
+            settingsStored = True
             'set the system up
             displaySettings.SpotSensorAuthorisation = True
             displaySettings.SpotSensor = True      'Turn ON 
@@ -159,20 +162,16 @@ Public Class frmProductionSetupLiteFinal
                 End If
                 ' Zoom is switched off whether or not zoom or the focus dialog passed.
                 stdfinal.zoom(False)
-                If success Then
-                    Try
-                        'turn the spatial mask back on
-                        stdfinal.setSpatialFilterMode2(True)
-                        success = True
-                    Catch xcp As Exception
-                        success = False
-                    End Try
-                Else
+                Try
+                    'turn the spatial mask back on
+                    stdfinal.setSpatialFilterMode2(True)
+                Catch xcp As Exception
                     success = False
-                End If
+                End Try
             End If
         End If
-        If success Then
+        testPassed = success
+        If settingsStored Then
             'reset camera settings back to previous settings
             Try
                 ' The snapshot from getDisplaySettings(False) goes back to the camera first. The
@@ -194,7 +193,7 @@ Public Class frmProductionSetupLiteFinal
                 MsgBox(xcp.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End Try
         End If
-        If success Then
+        If success AndAlso testPassed Then
             Pass.passTest(btnFocusVerdict)
         Else
             Fail.failTest(btnFocusVerdict)
