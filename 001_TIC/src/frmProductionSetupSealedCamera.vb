@@ -156,7 +156,7 @@ Public Class frmProductionSetupSealedCamera
             Mode.refresh()
             ' Both calibration points are sent before any scene is processed.
             TicCmdObj.setCalibTemps(mode0Target, mode2Target)  'default mode 0 temps
-            FactoryCal = New FactoryCalibrationTest(FactoryCalibrationTest.Test_Type.engineering)
+            FactoryCal = New FactoryCalibrationTest(FactoryCalibrationTest.Test_Type.production)
             calibOK = True
         Catch exp As SiLabsException
             calibOK = False
@@ -165,6 +165,7 @@ Public Class frmProductionSetupSealedCamera
             MsgBox("Failed to enter Calibration Mode" & vbCrLf & _
                "Calibration Cancelled.", vbExclamation, "Error")
             Me.Close()
+            Return False
         End Try
 
         Try
@@ -373,6 +374,7 @@ Public Class frmProductionSetupSealedCamera
                 btnMode2Test.Enabled = False
             End If
         End If
+        histTest.Dispose()
     End Sub
 
     ''' <summary>
