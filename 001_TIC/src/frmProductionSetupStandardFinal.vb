@@ -20,6 +20,7 @@ Public Class frmProductionSetupStandardFinal
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "Error")
             Utilities.Test.Fail.failTest(btnStartVerdict)
         End Try
+        frmProductionSerialNumTest.Dispose()
         enableControls(True)
     End Sub
 
@@ -94,6 +95,7 @@ Public Class frmProductionSetupStandardFinal
         Else
             Utilities.Test.Fail.failTest(btnFocusVerdict)
         End If
+        frmFocusTest.Dispose()
     End Sub
 
     ''' <summary>
