@@ -309,9 +309,11 @@ Public Class frmProductionSetupSubAssembly
 
 	Private Function setSplash() As Boolean
 		Dim frmSplash As New frmCameraSplash
-		Dim customSplashImage As Image
-		Dim defaultSplashImage As Image
+		Dim customSplashImage As Image = Nothing
+		Dim defaultSplashImage As Image = Nothing
 		Dim splashPath As String = Config.customSplashScreenPath
+
+		Try
 
 		Try
 			' Every model except P7030CUSTOM always loads CustomSplash.bmp from the working
@@ -397,6 +399,10 @@ Public Class frmProductionSetupSubAssembly
 		Catch ex As Exception
 			MsgBox("Failed to send Splash", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Error")
 			Return False
+		End Try
+		Finally
+			If Not customSplashImage Is Nothing Then customSplashImage.Dispose()
+			If Not defaultSplashImage Is Nothing Then defaultSplashImage.Dispose()
 		End Try
 
 	End Function
@@ -489,7 +495,7 @@ Public Class frmProductionSetupSubAssembly
 
 		btnFocusCameraResult.Visible = False
 		' Zoom In
-		If zoom(True) Then
+		If passFocusResult AndAlso zoom(True) Then
 			' begin Focus Test
 			frmMeasureFocusTest.ShowDialog()
 			If CBool(frmMeasureFocusTest.TestResult) Then
