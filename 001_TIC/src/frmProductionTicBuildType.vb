@@ -146,7 +146,7 @@ Partial Public Class frmProductionTicBuildType
 
     Private Sub configBuildType(ByVal file As String)
 
-        Dim sr As StreamReader
+        Dim sr As StreamReader = Nothing
         Dim currentGroup = "" ' holds current group
 
         If m_runTest = True Then
@@ -226,6 +226,7 @@ Partial Public Class frmProductionTicBuildType
 
             Catch ex As Exception
 
+                If sr IsNot Nothing Then sr.Close()
                 Cursor.Current = Cursors.Default
                 MsgBox(ex.Message, 16, "File Not Found")
                 m_ticBuildVerdict = False
