@@ -54,7 +54,7 @@ Partial Public Class frmProductionVideoPlayer
         Else
             fileInfo = New FileInfo(player)
             ' Takes the file name without extension, e.g. "C:\Apps\vlc.exe" gives "vlc".
-            playerName = player.Substring(player.LastIndexOf("\") + 1, player.LastIndexOf(".exe") - player.LastIndexOf("\") - 1)
+            playerName = player.Substring(player.LastIndexOf("\") + 1, player.LastIndexOf(".exe", StringComparison.OrdinalIgnoreCase) - player.LastIndexOf("\") - 1)
             TicMessage.PopupMsgBox("Selected " & playerName, 1000)
         End If
         ' Every path through here closes the form.
