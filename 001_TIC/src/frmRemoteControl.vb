@@ -204,8 +204,9 @@ Public Class frmRemoteControl
                 'Display it
                 Me.initialisePic(ThumbnailDisplay)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End Try
-            ' This line is reached after a failed load as well, because the Catch above swallows
+            ' This line is reached after a failed load as well, because the Catch above handles
             ' every exception.
             Me.Cursor = Cursors.Default
         End If
