@@ -1112,6 +1112,7 @@ Public Class frmStatusReport
         Dim aboutDlg As New frmAbout(False)
         Dim issueRef As String = aboutDlg.issueReference
         Dim releaseDate As String = aboutDlg.aboutControl.releaseDate
+        aboutDlg.Dispose()
         aboutDlg = Nothing
 
         ' GUI version
@@ -1237,7 +1238,7 @@ Public Class frmStatusReport
                 PrintLine(FileNumber, ",")
 
                 ' Timestamp heading
-                PrintLine(FileNumber, LocRM.GetString("TimeStamp") + "," + statusBar.Panels(0).Text)
+                PrintLine(FileNumber, LocRM.GetString("TimeStamp") + "," + Chr(34) + statusBar.Panels(0).Text + Chr(34))
 
                 ' Spacing
                 PrintLine(FileNumber, ",")
@@ -1318,6 +1319,7 @@ Public Class frmStatusReport
                                   e.Graphics.MeasureString(tempString, tempFont).Width, _
                                   e.Graphics.MeasureString(tempString, tempFont).Height)
         e.Graphics.DrawString(tempString, tempFont, Brushes.Black, tempRect)
+        tempFont.Dispose()
 
         ' Increment the print point for the next line
         yPosition += tempRect.Height
@@ -1335,6 +1337,7 @@ Public Class frmStatusReport
                                   e.Graphics.MeasureString(tempString, tempFont).Width, _
                                   e.Graphics.MeasureString(tempString, tempFont).Height)
         e.Graphics.DrawString(tempString, tempFont, Brushes.Black, tempRect)
+        tempFont.Dispose()
 
         ' Increment the print point for the next line
         yPosition += tempRect.Height
@@ -1350,6 +1353,7 @@ Public Class frmStatusReport
                                   e.Graphics.MeasureString(tempString, tempFont).Width, _
                                   e.Graphics.MeasureString(tempString, tempFont).Height)
         e.Graphics.DrawString(tempString, tempFont, Brushes.Black, tempRect)
+        tempFont.Dispose()
 
         ' Increment the print point for the next line
         yPosition += tempRect.Height
@@ -1433,7 +1437,13 @@ Public Class frmStatusReport
 
         Catch myWin32Exception
 
-            ' Only Win32Exception is caught here; other exceptions propagate to the caller.
+            ' Win32Exception and InvalidPrinterException are caught here; other exceptions
+            ' propagate to the caller.
+            MsgBox(LocRM.GetString("MsgBoxPrinterNotConnected"), MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, LocRM.GetString("MsgBoxPrinterAccessErr"))
+            printTab = False
+
+        Catch myInvalidPrinterException As System.Drawing.Printing.InvalidPrinterException
+
             MsgBox(LocRM.GetString("MsgBoxPrinterNotConnected"), MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, LocRM.GetString("MsgBoxPrinterAccessErr"))
             printTab = False
         End Try
