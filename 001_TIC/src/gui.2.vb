@@ -145,8 +145,8 @@ Partial Public Class gui
     End Sub
 
     Public Sub ClearDisplay()
-        ' Also queued with BeginInvoke; the delegate passed is callUpdateDisplayPanel.
-        BeginInvoke(callUpdateDisplayPanel)
+        ' Also queued with BeginInvoke; the delegate passed runs ClearDisplayPanel.
+        BeginInvoke(New MethodInvoker(AddressOf ClearDisplayPanel))
     End Sub
 
     Public Sub ClearDisplayPanel()
@@ -682,7 +682,11 @@ Partial Public Class gui
             Cursor.Current = Cursors.WaitCursor
 
             ' Display the {previous image} on the TIC (Send the image to the camera display)
-            Notify.TicCmdObj.showImageOnCam(prevNumImg)
+            If Not Notify.TicCmdObj.showImageOnCam(prevNumImg) Then
+                Cursor.Current = Cursors.Default
+                MsgBox(LocRM.GetString("MsgBoxMaxImgReached"), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("GUIImageLeftArrowTitle"))
+                Exit Sub
+            End If
 
             ' Finally update GUI objects
             imgNum.Value = prevNumImg
@@ -770,6 +774,7 @@ Partial Public Class gui
         'than buttons drawn on in GUI.
         statReport.Text = LocRM.GetString("frmStatusReport")
         statReport.ShowDialog(Me)
+        statReport.Dispose()
 
     End Sub
 
@@ -872,10 +877,16 @@ Partial Public Class gui
 
         'get the total number of pics in the camera
 
-        totalNumPics = Notify.TicCmdObj.getnumPics()
+        Try
+            totalNumPics = Notify.TicCmdObj.getnumPics()
+        Catch e1 As SiLabsException
+            Me.Cursor = Cursors.Default
+            MsgBox(e1.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+            Exit Sub
+        End Try
         ' The count and index are checked before asking for confirmation, so the user is never
-        ' asked about an image that does not exist. getnumPics is outside the Try, so a
-        ' SiLabsException from it is not caught here.
+        ' asked about an image that does not exist. A SiLabsException from getnumPics is
+        ' reported and ends the handler.
         If totalNumPics = 0 Then
             ' No images present
             Me.Cursor = Cursors.Default
@@ -903,6 +914,8 @@ Partial Public Class gui
                 Me.Cursor = Cursors.Default
                 MsgBox(e2.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End Try
+        Else
+            Me.Cursor = Cursors.Default
         End If
     End Sub
 
