@@ -7,7 +7,7 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Public Class NotifyBalloon
 
-    <DllImport("shell32", CharSet:=CharSet.Auto, SetLastError:=True)>
+    <DllImport("shell32", CharSet:=CharSet.Ansi, SetLastError:=True)>
     Private Shared Function Shell_NotifyIconA(ByVal dwMessage As Integer, ByRef pnid As NOTIFYICONDATA) As Integer
     End Function
 
@@ -132,7 +132,7 @@ Public Class NotifyBalloon
         ''' then passed to the base class so the window keeps its normal handling.
         ''' </summary>
         Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-            Select Case m.LParam.ToInt32
+            Select Case m.LParam.ToInt64
                 Case NIN_BALLOONHIDE
                     RaiseEvent BallonHidden()
                 Case NIN_BALLOONSHOW
@@ -165,7 +165,7 @@ Public Class NotifyBalloon
     Public Sub showNotifyBalloon(ByVal notifyIcon As System.Windows.Forms.NotifyIcon, ByVal title As String, ByVal content As String, Optional ByVal timeout As Integer = 0, Optional ByVal MessageType As BalloonMessageTypes = BalloonMessageTypes.None)
         Me.notifyIcon = notifyIcon
         Me.timeout = timeout
-        Me.timerEvent.Enabled = True
+        Me.timerEvent.Enabled = False
         ' The tick polls every 500 ms, so hiding can lag the timeout by up to about half a
         ' second. For example, a timeout of 1200 is met at the third tick, around 1500 ms.
         Me.timerEvent.Interval = 500
