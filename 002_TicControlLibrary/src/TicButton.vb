@@ -12,6 +12,8 @@ Public Class TicButton
 
     Private m_balloonTitle, m_balloonContent As String
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     Public Sub New()
         MyBase.New()
 
@@ -56,7 +58,16 @@ Public Class TicButton
             .CloseOnMouseClick = True
             ' The icon comes from the first image in imageListTicButton, so that list must
             ' hold at least one image.
-            .Icon = System.Drawing.Icon.FromHandle(CType(Me.imageListTicButton.Images(0), System.Drawing.Bitmap).GetHicon)
+            Dim iconBitmap As System.Drawing.Bitmap = CType(Me.imageListTicButton.Images(0), System.Drawing.Bitmap)
+            Dim hIcon As IntPtr = iconBitmap.GetHicon()
+            Try
+                Using tempIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+                    .Icon = CType(tempIcon.Clone(), System.Drawing.Icon)
+                End Using
+            Finally
+                If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+                iconBitmap.Dispose()
+            End Try
             .ShowBalloon(Me)
         End With
     End Sub
