@@ -92,6 +92,7 @@ Public Class TicSpinner
     End Sub
 
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
+        MyBase.OnValidating(e)
         doValidate()
     End Sub
 
