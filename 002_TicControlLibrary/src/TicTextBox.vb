@@ -18,15 +18,16 @@ Public Class TicTextBox
     End Property
 
     ''' <summary>
-    ''' Dropping the right-button press keeps the context menu from opening. Every other message
+    ''' Dropping the right-button press and release keeps the context menu from opening. Every other message
     ''' still reaches the base handler.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         '516 - WM_RBUTTONDOWN m.Msg
+        '517 - WM_RBUTTONUP m.Msg
         'if m_allowcontext is true call base handler
-        'if m_allowContext is false check if the msg is rbuttondown, then false
+        'if m_allowContext is false check if the msg is rbuttondown or rbuttonup, then false
 
-        If (Me.AllowContextClick = True) OrElse (m.Msg <> 516) Then
+        If (Me.AllowContextClick = True) OrElse ((m.Msg <> 516) AndAlso (m.Msg <> 517)) Then
             MyBase.WndProc(m)
         End If
 
