@@ -123,13 +123,13 @@ Public Class VoltageSpinner
     ''' Increment is not used.
     ''' </summary>
     Public Overrides Sub UpButton()
-        If Me.MilliVolts <= Me.Maximum Then
+        If Me.MilliVolts < Me.Maximum Then
             Me.MilliVolts = Me.MilliVolts + 1
         End If
     End Sub
 
     Public Overrides Sub DownButton()
-        If Me.MilliVolts >= Me.Minimum Then
+        If Me.MilliVolts > Me.Minimum Then
             Me.MilliVolts = Me.MilliVolts - 1
         End If
     End Sub
