@@ -275,14 +275,16 @@ Partial Public Class frmEngineering
                     MAC_Address.Add(dspParams.Mac_address_byte5_LSB)
                     Dim i As Integer
                     For i = 0 To splitout.Length - 1
-                        ' CInt throws on a non-numeric part. Only the upper bound of 255 is
-                        ' checked before sending.
+                        ' CInt throws on a non-numeric part. Each part must be 0 to 255, and
+                        ' no more than four parts are sent.
                         IP_Address.Add(CInt(splitout(i)))
                     Next
-                    If IP_Address(0) > 255 Or _
+                    If IP_Address.Count > 4 Or _
+                        IP_Address(0) > 255 Or _
                         IP_Address(1) > 255 Or _
                         IP_Address(2) > 255 Or _
-                        IP_Address(3) > 255 Then
+                        IP_Address(3) > 255 Or _
+                        IP_Address(0) < 0 Or IP_Address(1) < 0 Or IP_Address(2) < 0 Or IP_Address(3) < 0 Then
                         PopupErrorMsgBox("Error: Invalid IP address, range must be 0 - 255", 4000)
                         Exit Sub
                     End If
@@ -364,9 +366,10 @@ Partial Public Class frmEngineering
         Dim location As String
         Dim parameter As String = ""
         Dim str1 As String
+        Dim fileread As StreamReader = Nothing
         Try
             location = gui.WorkingDir & "\tordeLix_ip.ini"
-            Dim fileread As New StreamReader(location)
+            fileread = New StreamReader(location)
             While fileread.Peek <> -1
                 str1 = fileread.ReadLine()
                 Dim splitout As Array = Split(str1, ",")
@@ -379,6 +382,10 @@ Partial Public Class frmEngineering
             fileread.Close()
         Catch excpt As Exception
             MsgBox(excpt.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "File Not Found")
+        Finally
+            If fileread IsNot Nothing Then
+                fileread.Close()
+            End If
         End Try
     End Sub
 #End Region
