@@ -75,19 +75,14 @@ Public Class frmProductionSetupStandardFinal
             ' Zooms out whether or not the zoom in or the focus test succeeded.
             zoom(False)
 
-            ' Mode 2 is restored only when the focus test passed; otherwise the verdict is fail
-            ' and the camera is left in mode 1.
-            If result = True Then
-                'Reset Spatial Filter Mode to 2
-                Try
-                    setSpatialFilterMode2(True)
-                    result = True
-                Catch ex As Exception
-                    result = False
-                End Try
-            Else
+            ' Mode 2 is restored whether or not the focus test passed, so the camera is not left in
+            ' mode 1. Failing to restore it fails the verdict.
+            'Reset Spatial Filter Mode to 2
+            Try
+                setSpatialFilterMode2(True)
+            Catch ex As Exception
                 result = False
-            End If
+            End Try
 
         End If
         If result = True Then

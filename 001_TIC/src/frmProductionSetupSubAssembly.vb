@@ -459,6 +459,7 @@ Public Class frmProductionSetupSubAssembly
 		Dim currentDisplaySettings(2) As Boolean
 		Dim startDisplaySettings(2) As Boolean
 		Dim passFocusResult As Boolean
+		Dim settingsStored As Boolean = False
 		Dim ds As DisplaySettings
 
 		Try
@@ -474,6 +475,7 @@ Public Class frmProductionSetupSubAssembly
 			startDisplaySettings(0) = ds.SpotSensorAuthorisation
 			startDisplaySettings(1) = ds.SpotSensor
 			startDisplaySettings(2) = ds.ZoomX2Authorisation
+			settingsStored = True
 
 			' Both sets get the spot sensor and zoom x2 authorisation forced on before
 			' zooming.
@@ -509,9 +511,9 @@ Public Class frmProductionSetupSubAssembly
 
 		' Zoom Out
 		zoom(False)
-		' The saved flags are written back only when focus passes. After a failure both sets
-		' keep the forced-on flags.
-		If passFocusResult Then
+		' The saved flags are written back whether or not focus passed, once they were read.
+		' Failing to write them back fails the step.
+		If settingsStored Then
 			Try
 				Cursor.Current = Cursors.WaitCursor
 
@@ -527,7 +529,6 @@ Public Class frmProductionSetupSubAssembly
 
 				TicCmdObj.setDisplaySettings(True, ds.compile)
 
-				passFocusResult = True
 				Cursor.Current = Cursors.Default
 
 			Catch ex As Exception
