@@ -16,6 +16,10 @@ Public Class TicSpinner
     Private min As Integer
     Private m_isError As Boolean = False
 
+    <System.Runtime.InteropServices.DllImport("user32.dll")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     Public Sub New()
         MyBase.New()
 
@@ -26,7 +30,9 @@ Public Class TicSpinner
         CausesValidation = True
         ' The context menu icon is the second image in the list, so the list needs at least
         ' two images.
-        Me.ContextMenu = New ControlMenu(Me, System.Drawing.Icon.FromHandle(CType(Me.imageList.Images(1), Bitmap).GetHicon))
+        Dim hIcon As IntPtr = CType(Me.imageList.Images(1), Bitmap).GetHicon
+        Me.ContextMenu = New ControlMenu(Me, CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), System.Drawing.Icon))
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         ' Widening to the full Integer span lets any whole number be entered, so only
         ' doValidate decides what is out of range.
         Me.Maximum = Integer.MaxValue
