@@ -207,21 +207,28 @@ Public Class CameraMenuTests
         Assert.InRange(lowest(0), 530 - 30, 530)
     End Sub
 
+    ''' <summary>A 24-bit splash, and a 32-bit one that goes as 24-bit.</summary>
     <Fact>
     Public Sub SplashUploadSendsThe38424ByteStreamTheCameraKeeps()
         Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar
-        Notify.TicCmdObj.eraseDSPSplash(True)
-        Assert.False(Notify.TicCmdObj.splashSaved(True))
-        ui.onUi(Sub()
-                    Dim form As New frmCameraSplash
-                    form.Show()
-                    ui.answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"))
-                    form.Menu.MenuItems(0).MenuItems(0).PerformClick()
-                    form.Menu.MenuItems(1).MenuItems(0).PerformClick()
-                    form.Close()
-                End Sub)
-        Assert.Equal(38424, bar.Value)
-        Assert.True(Notify.TicCmdObj.splashSaved(True))
+        Dim deep As String = Path.Combine(folder, "deep.bmp")
+        Using picture As New Bitmap(Path.GetFullPath("Production/Splash/CustomSplash.bmp")), copy As New Bitmap(picture)
+            copy.Save(deep, Imaging.ImageFormat.Bmp)
+        End Using
+        For Each file As String In {Path.GetFullPath("Production/Splash/CustomSplash.bmp"), deep}
+            Notify.TicCmdObj.eraseDSPSplash(True)
+            Assert.False(Notify.TicCmdObj.splashSaved(True))
+            ui.onUi(Sub()
+                        Dim form As New frmCameraSplash
+                        form.Show()
+                        ui.answer(file)
+                        form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                        form.Menu.MenuItems(1).MenuItems(0).PerformClick()
+                        form.Close()
+                    End Sub)
+            Assert.Equal(38424, bar.Value)
+            Assert.True(Notify.TicCmdObj.splashSaved(True))
+        Next
     End Sub
 
     <Fact>
@@ -238,8 +245,14 @@ Public Class CameraMenuTests
                         Assert.Equal(strings.GetString("ImageFormatErrorTitle"), captions(1))
                         Assert.Null(found(Of PictureBox)(form, "splashBox").Image)
                         Assert.False(form.Menu.MenuItems(1).MenuItems(0).Enabled)
+                        ' Refused after a right one, it leaves the right one to be sent.
+                        ui.answer(Path.GetFullPath("Production/Splash/CustomSplash.bmp"), file, Nothing)
+                        form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                        form.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                        form.Menu.MenuItems(1).MenuItems(0).PerformClick()
                     End Using
                 End Sub)
+        Assert.Equal(38424, GuiFactory.getInstance.getProgressBar.Value)
     End Sub
 
 End Class

@@ -217,6 +217,11 @@ Public Class FactoryTests
         Dim form As frmEngineering = engineering("tabCalibration")
         click(form, "btnUpdateDynCalRate")
         Assert.True(SaveSettingsPending.State)
+        ' A Yes whose save the camera fails keeps the window open.
+        ui.answer(DialogResult.Yes, Nothing)
+        Camera.FailNextReply(Camera.Fault.BadChecksum)
+        ui.onUi(Sub() form.Close())
+        Assert.True(form.Visible)
         Dim boxes As List(Of String) = ui.answer("")
         ui.onUi(Sub() form.Close())
         Assert.Single(boxes)
