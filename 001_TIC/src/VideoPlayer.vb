@@ -20,7 +20,7 @@ Public Class VideoPlayer
     ' Starts preferred video player
     Public Sub launch()
 
-        Dim pia As FileInfo
+        Dim playerFile As FileInfo
         Dim playerFullPath As String
         Dim playerName As String
 
@@ -29,7 +29,7 @@ Public Class VideoPlayer
         If playerFullPath = "" Then playerFullPath = "C:\Program Files\QuickTime\QuickTimePlayer.exe"
 
         If playerFullPath <> "NO PLAYER" Then
-            pia = New FileInfo(playerFullPath)
+            playerFile = New FileInfo(playerFullPath)
             playerName = Path.GetFileNameWithoutExtension(playerFullPath)
         End If
 

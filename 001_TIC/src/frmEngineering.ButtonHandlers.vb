@@ -652,7 +652,7 @@ Partial Public Class frmEngineering
     ''' The form cursor is reset on close so a wait cursor left by an interrupted call does not
     ''' remain.
     ''' </summary>
-    Private Sub frmSetDateTime(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub resetCursorOnClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         ' Set form's disp.cursor back to default status
         Me.Cursor = Cursors.Default
