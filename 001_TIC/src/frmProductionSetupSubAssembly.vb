@@ -67,7 +67,7 @@ Public Class frmProductionSetupSubAssembly
 			Catch exError As SiLabsException
 				resetCntVerdict = False
 				Cursor.Current = Cursors.Default
-				MsgBox(CType(exError, SiLabsException).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+				MsgBox(exError.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
 			End Try
 		Else
 			'the button pressed is NO
@@ -205,7 +205,7 @@ Public Class frmProductionSetupSubAssembly
 			Cursor.Current = Cursors.WaitCursor
 		Catch ex As SiLabsException
 			Cursor.Current = Cursors.Default
-			MsgBox(CType(ex, SiLabsException).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Error")
+			MsgBox(ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Error")
 			frmProductionStartingValues.testResult = False
 			Utilities.Test.Fail.failTest(btnStartingValuesResult)
 			Exit Sub
@@ -371,7 +371,7 @@ Public Class frmProductionSetupSubAssembly
 				guiFactory.getInstance.Refresh()
 			Catch exError As SiLabsException
 				Cursor.Current = Cursors.Default
-				MsgBox(CType(exError, SiLabsException).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+				MsgBox(exError.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
 				guiFactory.getInstance.getProgressBar.Visible = False
 				guiFactory.getInstance.getProgInfoBar.Text = ""
 				guiFactory.getInstance.Refresh()
@@ -391,7 +391,7 @@ Public Class frmProductionSetupSubAssembly
 			Return True
 		Catch exError As SiLabsException
 			Cursor.Current = Cursors.Default
-			MsgBox(CType(exError, SiLabsException).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+			MsgBox(exError.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
 			guiFactory.getInstance.getProgressBar.Visible = False
 			guiFactory.getInstance.getProgInfoBar.Text = ""
 			guiFactory.getInstance.Refresh()
@@ -492,7 +492,7 @@ Public Class frmProductionSetupSubAssembly
 		Catch ex As Exception
 			passFocusResult = False
 			Cursor.Current = Cursors.Default
-			MsgBox(CType(ex, Exception).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+			MsgBox(ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
 		End Try
 
 		btnFocusCameraResult.Visible = False
@@ -534,7 +534,7 @@ Public Class frmProductionSetupSubAssembly
 			Catch ex As Exception
 				passFocusResult = False
 				Cursor.Current = Cursors.Default
-				MsgBox(CType(ex, Exception).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+				MsgBox(ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
 			End Try
 		End If
 

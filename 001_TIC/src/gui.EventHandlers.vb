@@ -79,11 +79,11 @@ Partial Public Class gui
             Cursor.Current = Cursors.Default
             ' Only a DSP time-out gets the localised image error text. Every other reason
             ' shows the exception text.
-            Dim failReason As SiLabsException.Reason = CType(e1, SiLabsException).getReason
+            Dim failReason As SiLabsException.Reason = e1.getReason
             If failReason = SiLabsException.Reason.DSP_NOT_READY_TIME_OUT Then
                 MsgBox(LocRM.GetString("getImageError"), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
             Else
-                MsgBox(CType(e1, SiLabsException).ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
+                MsgBox(e1.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End If
         End Try
     End Sub
