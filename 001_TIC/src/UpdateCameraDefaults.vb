@@ -49,9 +49,6 @@ Public Class UpdateCameraDefaults
                 End If
             Loop
 
-            'Close network file stream
-            objStreamReader.Close()
-
             Return allApplied
 
         Catch exMain As Exception

@@ -379,7 +379,6 @@ Partial Public Class frmEngineering
                     Network(splitout, splitout(1))
                 End If
             End While
-            fileread.Close()
         Catch excpt As Exception
             MsgBox(excpt.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "File Not Found")
         Finally
