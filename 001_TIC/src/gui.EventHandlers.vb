@@ -220,8 +220,6 @@ Partial Public Class gui
         End If
     End Sub
 
-    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
-
     Public Sub showBalloonMessage(ByVal title As String, ByVal message As String, ByVal control As Control)
         ' Create a new instance of a BalloonHelp class.
         Dim bh As New BalloonHelp
@@ -233,12 +231,7 @@ Partial Public Class gui
         bh.Content = message
         bh.EnableTimeout = True
         bh.Timeout = 4000
-        Dim hIcon As IntPtr = CType(imageList.Images(1), Bitmap).GetHicon
-        Dim tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-        ' The clone owns its own copy of the icon, so the handle from GetHicon can be released.
-        bh.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
-        tmpIcon.Dispose()
-        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        bh.Icon = IconHandle.iconFrom(CType(imageList.Images(1), Bitmap))
 
         ' Show the BalloonHelp attached to a control.
         bh.ShowBalloon(control)

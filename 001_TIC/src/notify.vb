@@ -26,13 +26,6 @@ Public Class Notify
     Private Const DBT_DEVICEREMOVECOMPLETE As Int32 = 32772
     Private Const DBT_DEVTYP_DEVICEINTERFACE As Int32 = 5
 
-    ' Native icon handle currently shown in the status bar panel.
-    Private m_statusIconHandle As IntPtr = IntPtr.Zero
-
-    <DllImport("user32.dll")> _
-    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
-    End Function
-
     Public Sub New()
 
         MyBase.New()
@@ -205,13 +198,8 @@ Public Class Notify
         End Select
 
 
-        Dim hIcon As IntPtr = bmp.GetHicon()
+        GuiFactory.getInstance().statusBarConnectInfo.Icon = TicControlLibrary.IconHandle.iconFrom(bmp)
         bmp.Dispose()
-        GuiFactory.getInstance().statusBarConnectInfo.Icon = System.Drawing.Icon.FromHandle(hIcon)
-        If (m_statusIconHandle <> IntPtr.Zero) Then
-            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(m_statusIconHandle)
-        End If
-        m_statusIconHandle = hIcon
 
     End Sub
 

@@ -12,8 +12,6 @@ Public Class TicButton
 
     Private m_balloonTitle, m_balloonContent As String
 
-    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
-
     Public Sub New()
         MyBase.New()
 
@@ -58,16 +56,9 @@ Public Class TicButton
             .CloseOnMouseClick = True
             ' The icon comes from the first image in imageListTicButton, so that list must
             ' hold at least one image.
-            Dim iconBitmap As System.Drawing.Bitmap = CType(Me.imageListTicButton.Images(0), System.Drawing.Bitmap)
-            Dim hIcon As IntPtr = iconBitmap.GetHicon()
-            Try
-                Using tempIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                    .Icon = CType(tempIcon.Clone(), System.Drawing.Icon)
-                End Using
-            Finally
-                If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
-                iconBitmap.Dispose()
-            End Try
+            Using iconBitmap As System.Drawing.Bitmap = CType(Me.imageListTicButton.Images(0), System.Drawing.Bitmap)
+                .Icon = IconHandle.iconFrom(iconBitmap)
+            End Using
             .ShowBalloon(Me)
         End With
     End Sub

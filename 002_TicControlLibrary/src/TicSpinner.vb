@@ -16,10 +16,6 @@ Public Class TicSpinner
     Private min As Integer
     Private m_isError As Boolean = False
 
-    <System.Runtime.InteropServices.DllImport("user32.dll")> _
-    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
-    End Function
-
     Public Sub New()
         MyBase.New()
 
@@ -30,9 +26,7 @@ Public Class TicSpinner
         CausesValidation = True
         ' The context menu icon is the second image in the list, so the list needs at least
         ' two images.
-        Dim hIcon As IntPtr = CType(Me.imageList.Images(1), Bitmap).GetHicon
-        Me.ContextMenu = New ControlMenu(Me, CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), System.Drawing.Icon))
-        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        Me.ContextMenu = New ControlMenu(Me, IconHandle.iconFrom(CType(Me.imageList.Images(1), Bitmap)))
         ' Widening to the full Integer span lets any whole number be entered, so only
         ' doValidate decides what is out of range.
         Me.Maximum = Integer.MaxValue

@@ -102,10 +102,6 @@ Public Class VoltageSpinner
         End Set
     End Property
 
-    <System.Runtime.InteropServices.DllImport("user32.dll")> _
-    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
-    End Function
-
     REM sets up and displays balloon error
     Sub showBalloonError()
         Dim bal As New Balloon.NET.BalloonHelp
@@ -117,9 +113,7 @@ Public Class VoltageSpinner
             .CloseOnMouseClick = False
 
             ' The error balloon uses the first image in the list.
-            Dim hIcon As IntPtr = CType(Me.imageList.Images(0), Bitmap).GetHicon
-            .Icon = CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), System.Drawing.Icon)
-            If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+            .Icon = IconHandle.iconFrom(CType(Me.imageList.Images(0), Bitmap))
             .ShowBalloon(Me)
         End With
     End Sub

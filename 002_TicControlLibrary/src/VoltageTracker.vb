@@ -19,10 +19,6 @@ Public Class VoltageTracker
 
     Private menu As ControlMenu
 
-    <System.Runtime.InteropServices.DllImport("user32.dll")> _
-    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
-    End Function
-
     Private Const VSKIM_UPPER As Integer = 5500
     Private Const VSKIM_LOWER As Integer = 3300
 
@@ -69,10 +65,7 @@ Public Class VoltageTracker
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        Dim hIcon As IntPtr = CType(Me.imageList.Images(1), Bitmap).GetHicon
-        Dim menuIcon As System.Drawing.Icon = CType(System.Drawing.Icon.FromHandle(hIcon).Clone(), System.Drawing.Icon)
-        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
-        menu = New ControlMenu(Me, menuIcon)
+        menu = New ControlMenu(Me, IconHandle.iconFrom(CType(Me.imageList.Images(1), Bitmap)))
         ' The same menu instance serves both the tracker and the inner spinner.
         Me.ContextMenu = menu
         Me.voltageSpinner.ContextMenu = menu
