@@ -274,10 +274,9 @@ Partial Public Class frmEngineering
     Private Sub PermStoreDisplaySettings(ByVal customer As Boolean)
         ' Repaints the form before the blocking camera calls take the UI thread.
         Me.Refresh()
-        writeDisplaySettings(customer)
         ' The values are written first and then saved only if the write succeeded, so the
         ' save persists what was just sent.
-        If displayWriteOk Then
+        If writeDisplaySettings(customer) Then
             saveSettings(customer)
         End If
         If Not customer Then
@@ -299,11 +298,9 @@ Partial Public Class frmEngineering
         refreshTabs(engineeringTab, Nothing)
     End Sub
 
-    Private displayWriteOk As Boolean
-
     ''' <summary>Writes display settings from the display to the Tic via the Ticlib.</summary>
-    Private Sub writeDisplaySettings(ByVal customer As Boolean)
-        displayWriteOk = False
+    ''' <returns>True when the camera took them.</returns>
+    Private Function writeDisplaySettings(ByVal customer As Boolean) As Boolean
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -333,7 +330,7 @@ Partial Public Class frmEngineering
             ' settings must already hold an object from readDisplaySettings. Fields not
             ' assigned above keep the values last loaded.
             Notify.TicCmdObj.setDisplaySettings(customer, settings.compile())
-            displayWriteOk = True
+            writeDisplaySettings = True
 
             Cursor.Current = Cursors.Default
 
@@ -346,7 +343,7 @@ Partial Public Class frmEngineering
                 MsgBox(ex.ToString, MsgBoxStyle.Exclamation, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End If
         End Try
-    End Sub
+    End Function
 
     ''' <summary>Saves Display Settings to EEPROM via the Ticlib.</summary>
     Public Sub saveSettings(ByVal customer As Boolean)

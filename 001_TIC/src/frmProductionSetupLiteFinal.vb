@@ -103,7 +103,6 @@ Public Class frmProductionSetupLiteFinal
         Dim displaySettings As New DisplaySettings
         Dim cmdStr As ArrayList
         Dim settingsStored As Boolean = False
-        Dim testPassed As Boolean
 
         btnFocusVerdict.Visible = False
         Try
@@ -170,7 +169,6 @@ Public Class frmProductionSetupLiteFinal
                 End Try
             End If
         End If
-        testPassed = success
         If settingsStored Then
             'reset camera settings back to previous settings
             Try
@@ -185,7 +183,6 @@ Public Class frmProductionSetupLiteFinal
                 displaySettings.ZoomX2Authorisation = currentTestSettings(2)
                 'apply the settings to the global settings as well
                 Notify.TicCmdObj.setDisplaySettings(True, displaySettings.compile)
-                success = True
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Catch xcp As Exception
                 success = False
@@ -193,7 +190,7 @@ Public Class frmProductionSetupLiteFinal
                 MsgBox(xcp.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, LocRM.GetString("MsgBoxStandardErrorHeader"))
             End Try
         End If
-        If success AndAlso testPassed Then
+        If success Then
             Pass.passTest(btnFocusVerdict)
         Else
             Fail.failTest(btnFocusVerdict)
