@@ -1559,7 +1559,7 @@ Public Class TicCommands
 
     'Check if usbIO was initialized
     Public Function isConnected() As Boolean
-        Return (usbIO Is Nothing)
+        Return (Not usbIO Is Nothing)
     End Function
 
     'Reset the write buffer

@@ -46,6 +46,7 @@ Public Class StartupTests
         Dim gui As gui = start()
         Assert.Equal("Camera connected", status(gui))
         Assert.Equal(ConnectionState.State.connected, ConnectionState.CurrentState)
+        Assert.True(Notify.TicCmdObj.isConnected())
         Assert.True(found(Of Control)(gui, "grpCameraImg").Enabled)
         Assert.True(gui.Menu.MenuItems(0).MenuItems(0).Enabled)
     End Sub
