@@ -92,10 +92,13 @@ Partial Public Class ThumbnailPanel
     Private Sub singleDownload(ByVal imgNum As Integer)
         language.load()
 
-        GuiFactory.getInstance().EnableCameraFeatures(False, True)
-        GuiFactory.getInstance.getCancelLink.Visible = False
-        GuiFactory.getInstance().setCursor(Cursors.WaitCursor)
-        GuiFactory.getInstance().getProgressBar().Visible = True
+        ' This runs on the worker thread, so the window is changed on the UI thread that owns it.
+        GuiFactory.getInstance().Invoke(New MethodInvoker(Sub()
+            GuiFactory.getInstance().EnableCameraFeatures(False, True)
+            GuiFactory.getInstance.getCancelLink.Visible = False
+            GuiFactory.getInstance().setCursor(Cursors.WaitCursor)
+            GuiFactory.getInstance().getProgressBar().Visible = True
+        End Sub))
         ' image is cleared first, so a failed getPicture leaves Nothing behind and no stale
         ' picture. The completed handler adds image only when there was no error.
         Me.image = Nothing
@@ -119,9 +122,12 @@ Partial Public Class ThumbnailPanel
 
         language.load()
 
-        GuiFactory.getInstance().EnableCameraFeatures(False, True)
-        GuiFactory.getInstance().getCancelLink.Visible = True
-        GuiFactory.getInstance().setCursor(Cursors.WaitCursor)
+        ' This runs on the worker thread, so the window is changed on the UI thread that owns it.
+        GuiFactory.getInstance().Invoke(New MethodInvoker(Sub()
+            GuiFactory.getInstance().EnableCameraFeatures(False, True)
+            GuiFactory.getInstance().getCancelLink.Visible = True
+            GuiFactory.getInstance().setCursor(Cursors.WaitCursor)
+        End Sub))
 
         'report progress to progress bar control
         numPics = Notify.TicCmdObj.getnumPics()
@@ -149,7 +155,7 @@ Partial Public Class ThumbnailPanel
 
                 Notify.TicCmdObj.isDSPReady()
 
-                GuiFactory.getInstance().getProgressBar().Visible = True
+                GuiFactory.getInstance().Invoke(New MethodInvoker(Sub() GuiFactory.getInstance().getProgressBar().Visible = True))
                 'Download Images
                 Me.image = New ImageThumbnail(Notify.TicCmdObj.getPicture(i), False)
                 'Results returned in Me.image

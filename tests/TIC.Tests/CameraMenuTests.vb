@@ -118,6 +118,7 @@ Public Class CameraMenuTests
     Public Sub RemoteControlCapturesZoomsStreamsAndShowsADroppedImage()
         Dim gui As gui = GuiFactory.getInstance
         Dim count As Integer = Notify.TicCmdObj.getnumPics()
+        ui.onUi(Sub() gui.Show())
         ui.Notifier.BeginInvoke(New MethodInvoker(Sub() gui.Menu.MenuItems(0).MenuItems(4).PerformClick()))
         Dim remote As frmRemoteControl = Nothing
         Dim picture As PictureBox = Nothing

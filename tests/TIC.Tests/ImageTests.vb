@@ -82,14 +82,20 @@ Public Class ImageTests
         Dim panel As ThumbnailPanel = emptyCanvas()
         Dim count As Integer = Notify.TicCmdObj.getnumPics()
         Dim bar As ProgressBar = GuiFactory.getInstance.getProgressBar
-        ui.onUi(Sub() panel.getSingleThumbnail(2, False))
-        waitFor(panel, 1)
-        ui.onUi(Sub()
-                    bar.Value = 0
-                    bar.Maximum = 38436 * count
-                    panel.getAllThumbnails()
-                End Sub)
-        waitFor(panel, 1 + count)
+        ' As under a debugger on Windows: a window changed from the workers' thread throws.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            ui.onUi(Sub() panel.getSingleThumbnail(2, False))
+            waitFor(panel, 1)
+            ui.onUi(Sub()
+                        bar.Value = 0
+                        bar.Maximum = 38436 * count
+                        panel.getAllThumbnails()
+                    End Sub)
+            waitFor(panel, 1 + count)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
         Dim names = thumbs(panel).Select(Function(t) t.getImage.Name)
         Assert.Equal({"Camera Location 2", "Camera Location 1"}, names.Take(2))
         Assert.Contains("3/2/2012 11:10:20", thumbs(panel)(0).Info)
