@@ -231,11 +231,20 @@ Partial Public Class frmProductionSetHistogramTest
                 optCalIntShort.Checked = True
             End If
 
+        ElseIf calibrationMode = 3 Then
+
+            FidMode.Counts = calModeParams.Vfid_mode3
+            SkimMode.Counts = calModeParams.Vskimming_mode3
+
+            If calModeParams.Long_integration_mode_3 Then
+                optCalIntLong.Checked = True
+            Else
+                optCalIntShort.Checked = True
+            End If
+
         End If
 
-        ' The Peltier set point is refreshed for every mode. FID, skimming and integration time
-        ' are only updated for modes 0, 1 and 2, so any other mode leaves those controls as they
-        ' were.
+        ' The Peltier set point is refreshed for every mode.
         peltier_set_point = calModeParams.Peltier_set_point
         numPeltier_set_point.Counts = calModeParams.Peltier_set_point
 

@@ -142,6 +142,21 @@ Public Class ProductionTests
     End Sub
 
     <Fact>
+    Public Sub HistogramSetupOfModeThreeShowsThatModesBiases()
+        Dim mode As New ModeParameters
+        mode.refresh()
+        Notify.TicCmdObj.setCameraMode(3)
+        Notify.TicCmdObj.setBiasLevels(8192, 8192, mode.Peltier_set_point)
+        Notify.TicCmdObj.setCameraMode(0)
+        Dim histogram As New frmProductionSetHistogramTest With {.selectCalibrationMode = 3}
+        run(histogram, Sub(f)
+                           Assert.Equal({2000, 4400}, {found(Of VoltageTracker)(f, "FidMode").VoltsValue, found(Of VoltageTracker)(f, "SkimMode").VoltsValue})
+                           click(f, "btnClose")
+                       End Sub)
+        Notify.TicCmdObj.setCameraMode(0)
+    End Sub
+
+    <Fact>
     Public Sub ModeZeroCalibrationFailsOnADeadPixelGroup()
         Notify.TicCmdObj.killPixel(10, 10)
         Notify.TicCmdObj.killPixel(10, 11)
