@@ -86,17 +86,19 @@ Public Class VoltageSpinner
             Return m_volts
         End Get
         Set(ByVal Value As Integer)
+            Dim previous As Integer = m_volts
             Try
                 If Not m_conversionType Is Nothing Then
                     ' m_volts is stored before Value so that ValueChanged handlers reading
                     ' MilliVolts see the new figure.
                     m_volts = Value
-                    ' If this throws, m_volts keeps the new figure while Value and m_counts
-                    ' keep their previous ones.
+                    ' If this throws, m_volts goes back to its previous figure, so it agrees
+                    ' with Value and m_counts again.
                     Me.Value = m_volts
                     m_counts = m_conversionType.calcCounts(MilliVolts)
                 End If
             Catch ex As ArgumentException
+                m_volts = previous
                 showBalloonError()
             End Try
         End Set

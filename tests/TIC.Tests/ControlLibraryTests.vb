@@ -64,6 +64,10 @@ Public Class ControlLibraryTests
             tracker.doValidate()
             Assert.True(tracker.IsOutofRange)
             Assert.Equal(4400, slider.Value)
+            ' Past the spinner's Maximum of 10000 the figure is refused and the last one stays.
+            tracker.VoltsValue = 20000
+            Assert.Equal(6000, tracker.VoltsValue)
+            openBalloon().Close()
         End Using
     End Sub
 
