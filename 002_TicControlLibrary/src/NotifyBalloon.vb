@@ -48,6 +48,9 @@ Public Class NotifyBalloon
     Private Const NIN_BALLOONTIMEOUT As Long = WM_USER + &H4
     Private Const NIN_BALLOONUSERCLICK As Long = WM_USER + &H5
 
+    '// The callback message that NotifyIcon gives the shell for its icon
+    Private Const WM_TRAYMOUSEMESSAGE As Integer = WM_USER + 1024
+
     ''' <summary>
     ''' Field order and the fixed string sizes of 128, 256 and 64 must match the shell's
     ''' structure layout. cbSize is taken from this layout.
@@ -128,20 +131,23 @@ Public Class NotifyBalloon
         End Sub
 
         ''' <summary>
-        ''' The shell reports balloon state in LParam as WM_USER plus 2 to 5. Every message is
-        ''' then passed to the base class so the window keeps its normal handling.
+        ''' The shell reports balloon state in the LParam of the icon's callback message as
+        ''' WM_USER plus 2 to 5. Every message is then passed to the base class so the window
+        ''' keeps its normal handling.
         ''' </summary>
         Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-            Select Case m.LParam.ToInt64
-                Case NIN_BALLOONHIDE
-                    RaiseEvent BallonHidden()
-                Case NIN_BALLOONSHOW
-                    RaiseEvent BallonShown()
-                Case NIN_BALLOONTIMEOUT
-                    RaiseEvent BallonTimedOut()
-                Case NIN_BALLOONUSERCLICK
-                    RaiseEvent BallonClicked()
-            End Select
+            If m.Msg = WM_TRAYMOUSEMESSAGE Then
+                Select Case m.LParam.ToInt64
+                    Case NIN_BALLOONHIDE
+                        RaiseEvent BallonHidden()
+                    Case NIN_BALLOONSHOW
+                        RaiseEvent BallonShown()
+                    Case NIN_BALLOONTIMEOUT
+                        RaiseEvent BallonTimedOut()
+                    Case NIN_BALLOONUSERCLICK
+                        RaiseEvent BallonClicked()
+                End Select
+            End If
             MyBase.WndProc(m)
         End Sub
 
